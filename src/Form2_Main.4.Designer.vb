@@ -1,0 +1,4 @@
+Partial Class Form2_Main
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,9 @@
+Public Class Form92_key2
+    Private Sub Cmd_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_OK.Click
+        Me.Close()
+    End Sub
+
+    Private Sub Cmd_Web_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Web.Click
+        System.Diagnostics.Process.Start("http://www.popvendor.example/torokupop.htm")
+    End Sub
+End Class
