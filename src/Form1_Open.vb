@@ -72,22 +72,22 @@ Public Class Form1_Open
         Sw_Detail = 0
         Sw_DatPath = GetSetting("POPn@vi", "PopMain", "DPath", "") 'Ver1.09
         If Sw_DatPath = "" Then
-            SaveSetting("POPn@vi", "PopMain", "DPath", "C:\POPn@vi\DATA\")
-            Sw_DatPath = "C:\POPn@vi\DATA\"
+            SaveSetting("POPn@vi", "PopMain", "DPath", C_DatPath)
+            Sw_DatPath = C_DatPath
         End If
         ' A trailing "\" is required because names are appended directly, as in Sw_DatPath & name.
-        If Microsoft.VisualBasic.Right(Sw_DatPath, 1) <> "\" Then
-            Sw_DatPath = Sw_DatPath & "\"
+        If Microsoft.VisualBasic.Right(Sw_DatPath, 1) <> C_PathSep Then
+            Sw_DatPath = Sw_DatPath & C_PathSep
         End If
         Txt_DatPath.Text = Sw_DatPath
         'Ver1.12
         Sw_GazPath = GetSetting("POPn@vi", "PopMain", "GPath", "") 'Ver1.09
         If Sw_GazPath = "" Then
-            SaveSetting("POPn@vi", "PopMain", "GPath", "C:\POPn@vi\PIC\")
-            Sw_GazPath = "C:\POPn@vi\PIC\"
+            SaveSetting("POPn@vi", "PopMain", "GPath", C_GazPath)
+            Sw_GazPath = C_GazPath
         End If
-        If Microsoft.VisualBasic.Right(Sw_GazPath, 1) <> "\" Then
-            Sw_GazPath = Sw_GazPath & "\"
+        If Microsoft.VisualBasic.Right(Sw_GazPath, 1) <> C_PathSep Then
+            Sw_GazPath = Sw_GazPath & C_PathSep
         End If
         Txt_GazPath.Text = Sw_GazPath
         'Ver1.12
@@ -104,7 +104,7 @@ Public Class Form1_Open
             Chk_Jikai.Checked = False
         End If
         'MDB File Check
-        If Dir("C:\POPn@vi\DATA\Pop見本.Mdb") = "" Then 'Mddb Not Found
+        If Dir(C_DatPath & "POP見本.mdb") = "" Then 'Mddb Not Found
             MkDir_rtn()
         End If
         MDB_Disp_Rtn()
@@ -161,7 +161,7 @@ Public Class Form1_Open
         ' Walks back from the end, blanking characters up to the last "\" and keeping the "\".
         ' With RTrim this turns "C:\POPn@vi\DATA\a.mdb" into "C:\POPn@vi\DATA\".
         While Not (i = 0 Or no = 1)
-            If Mid(Top_Folder, i, 1) = "\" Then
+            If Mid(Top_Folder, i, 1) = C_PathSep Then
                 no = 1
             Else
                 Mid(Top_Folder, i, 1) = " "
@@ -170,9 +170,9 @@ Public Class Form1_Open
         End While
 TopFolder_END:
         Top_Folder = RTrim(Top_Folder)
-        If Microsoft.VisualBasic.Right(Top_Folder, 1) = "\" Then
+        If Microsoft.VisualBasic.Right(Top_Folder, 1) = C_PathSep Then
         Else
-            Top_Folder = Top_Folder + "\"
+            Top_Folder = Top_Folder + C_PathSep
         End If
         ' AllDirectories also lists files in subfolders. A missing folder throws here, and Load's
         ' Try then ends the refresh.
@@ -436,8 +436,8 @@ DBMDB_Disp_Rtn_loop:
                     DB_File_Name_Nm = CNull(Key_S, "")
                     DB_File_Name = Sw_DatPath & CNull(Key_S, "")
                     StPIC_Path = Sw_PicPath
-                    If Microsoft.VisualBasic.Right(StPIC_Path, 1) <> "\" Then
-                        StPIC_Path = StPIC_Path & "\"
+                    If Microsoft.VisualBasic.Right(StPIC_Path, 1) <> C_PathSep Then
+                        StPIC_Path = StPIC_Path & C_PathSep
                     End If
 
                     ' The preview name is the file name minus its 4-character extension plus
@@ -477,15 +477,15 @@ DBMDB_Disp_Rtn_loop:
         ' The blank template PopDB.mdb must sit beside the executable.
         Pic_path = System.IO.Path.GetDirectoryName( _
                                     System.Reflection.Assembly.GetExecutingAssembly.Location)
-        Pic_path = Pic_path & "\PopDB.mdb"
+        Pic_path = Pic_path & C_PathSep & "PopDB.mdb"
         File_Name = ""
         File_String = ""
 
         kk = 0
-        If Microsoft.VisualBasic.Right(Sw_DatPath, 1) = "\" Then
+        If Microsoft.VisualBasic.Right(Sw_DatPath, 1) = C_PathSep Then
             Sw_Save = Sw_DatPath
         Else
-            Sw_Save = Sw_DatPath + ("\")
+            Sw_Save = Sw_DatPath + (C_PathSep)
         End If
         ' Suggests the first free name among 新規.mdb and 新規1.mdb to 新規20.mdb. If all are taken,
         ' File_Name is left at 新規20.mdb.
@@ -529,11 +529,11 @@ DBMDB_Disp_Rtn_loop:
             ' Blanks the last "\" and everything before it. Trim then leaves only the file name,
             ' so "D:\x\新規1.mdb" becomes "新規1.mdb".
             While Not (i = 0)
-                If Microsoft.VisualBasic.Mid(Sw_Save, i, 1) = "\" Then
+                If Microsoft.VisualBasic.Mid(Sw_Save, i, 1) = C_PathSep Then
                     fg = 1
-                    Microsoft.VisualBasic.Mid(Sw_Save, i, 1) = " "
+                    Mid(Sw_Save, i, 1) = " "
                 ElseIf fg = 1 Then
-                    Microsoft.VisualBasic.Mid(Sw_Save, i, 1) = " "
+                    Mid(Sw_Save, i, 1) = " "
                 Else
                     ' Nothing
                 End If
@@ -551,11 +551,11 @@ DBMDB_Disp_Rtn_loop:
 
     Private Sub Cmd_Syoki_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Syoki.Click
         ' Resets both folders to the defaults and stores them in the registry.
-        SaveSetting("POPn@vi", "PopMain", "DPath", "C:\POPn@vi\DATA\")
-        Sw_DatPath = "C:\POPn@vi\DATA\"
+        SaveSetting("POPn@vi", "PopMain", "DPath", C_DatPath)
+        Sw_DatPath = C_DatPath
         Txt_DatPath.Text = Sw_DatPath
-        SaveSetting("POPn@vi", "PopMain", "GPath", "C:\POPn@vi\PIC\")
-        Sw_GazPath = "C:\POPn@vi\PIC\"
+        SaveSetting("POPn@vi", "PopMain", "GPath", C_GazPath)
+        Sw_GazPath = C_GazPath
         Txt_GazPath.Text = Sw_GazPath
     End Sub
 
@@ -580,8 +580,8 @@ DBMDB_Disp_Rtn_loop:
             RtnKey = FolderBrowserDialog1.ShowDialog()
             If RtnKey = System.Windows.Forms.DialogResult.OK Then
                 ' Adds the trailing "\" that later path joins depend on.
-                If Microsoft.VisualBasic.Right(FolderBrowserDialog1.SelectedPath, 1) <> "\" Then
-                    Sw_DatPath = FolderBrowserDialog1.SelectedPath & "\"
+                If Microsoft.VisualBasic.Right(FolderBrowserDialog1.SelectedPath, 1) <> C_PathSep Then
+                    Sw_DatPath = FolderBrowserDialog1.SelectedPath & C_PathSep
                 Else
                     Sw_DatPath = FolderBrowserDialog1.SelectedPath
                 End If
@@ -606,8 +606,8 @@ DBMDB_Disp_Rtn_loop:
             FolderBrowserDialog1.ShowNewFolderButton = False
             RtnKey = FolderBrowserDialog1.ShowDialog()
             If RtnKey = System.Windows.Forms.DialogResult.OK Then
-                If Microsoft.VisualBasic.Right(FolderBrowserDialog1.SelectedPath, 1) <> "\" Then
-                    Sw_GazPath = FolderBrowserDialog1.SelectedPath & "\"
+                If Microsoft.VisualBasic.Right(FolderBrowserDialog1.SelectedPath, 1) <> C_PathSep Then
+                    Sw_GazPath = FolderBrowserDialog1.SelectedPath & C_PathSep
                 Else
                     Sw_GazPath = FolderBrowserDialog1.SelectedPath
                 End If

@@ -164,6 +164,7 @@ Partial Public Class Form2_Main
         BodyTbl(i).zentai = 1
         BodyTbl(i).futi = 0
         BodyTbl(i).barcd = 0                               '20131203   追加   2014/03/28
+        Sw_update = 1
 
         Call Clr_Property_Rtn()                           'プロパティのクリア
         Shape1.Visible = False
@@ -241,6 +242,7 @@ Partial Public Class Form2_Main
         BodyTbl(1).Zokusei = 0
 
         Body_Max = 1
+        Sw_update = 1
 
         Call Disp_PopList_Rtn()                            'POPのリスト表示（Listview)
         Call Clr_Property_Rtn()                           'プロパティのクリア
@@ -303,6 +305,7 @@ Partial Public Class Form2_Main
                 BodyTbl(i).Sya = FontDialog1.Font.Italic
                 BodyTbl(i).Uchi = FontDialog1.Font.Strikeout
                 BodyTbl(i).Sita = FontDialog1.Font.Underline
+                Sw_update = 1
 
                 Call Clr_Property_Rtn()                         'プロパティのクリア
                 Call Disp_Property_Rtn()                        '正式なプロパティの表示
@@ -354,6 +357,7 @@ Partial Public Class Form2_Main
         ' The array is not shrunk; the slot past Body_Max keeps stale data, and only the first
         ' Body_Max rows count as items.
         Body_Max = Body_Max - 1
+        Sw_update = 1
 
         ' Selection moves to the previous item, or stays on item 1 when the first item was
         ' deleted.
@@ -407,6 +411,7 @@ Partial Public Class Form2_Main
             lbl_Color.BackColor = ColorTranslator.FromWin32(rgb)
 
             BodyTbl(ww_BodyIX).Iro = (CNull(Txt_Color.Text, 0))
+            Sw_update = 1
 
             Pic1_Refresh()                                     '印刷内容再描画
 
@@ -431,6 +436,7 @@ Partial Public Class Form2_Main
             lbl_Color1.BackColor = ColorTranslator.FromWin32(rgb)
 
             BodyTbl(ww_BodyIX).iro1 = (CNull(Txt_Color1.Text, 0))
+            Sw_update = 1
 
             Pic1_Refresh()                                     '印刷内容再描画
 

@@ -93,7 +93,7 @@ Partial Public Class Form2_Main
         ' Working from the last character back, this blanks each character until a backslash is
         ' hit, so RTrim leaves the folder part, e.g. "C:\pop\a.mdb" becomes "C:\pop\".
         While Not (i = 0 Or wwx = 1)
-            If Mid(wwDir, CInt(i), 1) = "\" Then 'ディレクトリセパレータ(\)を返す。ﾌｧｲﾙ名前を取られると出てこない
+            If Mid(wwDir, CInt(i), 1) = C_PathSep Then 'ディレクトリセパレータ(\)を返す。ﾌｧｲﾙ名前を取られると出てこない
                 wwx = 1
             Else
                 Mid(wwDir, CInt(i), 1) = " " 'ファイル名の一字を削除
@@ -134,7 +134,7 @@ Partial Public Class Form2_Main
             ' Collects the characters after the last backslash, e.g. "D:\x\b.mdb" gives "b.mdb"; a
             ' path with no backslash is taken whole.
             While i >= 1
-                If Mid(DB_File_Name, CInt(i), 1) = "\" Then 'ディレクトリセパレータ(\)を返す。ﾌｧｲﾙ名前を取られると出てこない
+                If Mid(DB_File_Name, CInt(i), 1) = C_PathSep Then 'ディレクトリセパレータ(\)を返す。ﾌｧｲﾙ名前を取られると出てこない
                     Exit While
 
                 End If
@@ -210,7 +210,7 @@ Partial Public Class Form2_Main
         ' The blank template PopDB.Mdb is looked for in the folder of the running executable.
         wwDbDir = System.IO.Path.GetDirectoryName( _
                   System.Reflection.Assembly.GetExecutingAssembly().Location)
-        wwDbDir = wwDbDir & "\PopDB.Mdb"
+        wwDbDir = wwDbDir & C_PathSep & "PopDB.mdb"
 
 
         wwFileName = ""
@@ -218,10 +218,10 @@ Partial Public Class Form2_Main
 
         ' A trailing backslash is added only when missing, so names are never joined without a
         ' separator.
-        If Microsoft.VisualBasic.Right(Sw_DatPath, 1) = "\" Then
+        If Microsoft.VisualBasic.Right(Sw_DatPath, 1) = C_PathSep Then
             wwFilePath_sv = Sw_DatPath
         Else
-            wwFilePath_sv = Sw_DatPath & "\"
+            wwFilePath_sv = Sw_DatPath & C_PathSep
         End If
 
         ' Proposes the first free name among 新規.mdb and 新規1.mdb to 新規20.mdb; if all 21 exist, the
@@ -271,7 +271,7 @@ Partial Public Class Form2_Main
             wwFileName = wwDir
             wwx = 0
             While i <> 0
-                If Mid(wwFileName, CInt(i), 1) = "\" Then
+                If Mid(wwFileName, CInt(i), 1) = C_PathSep Then
 
                     wwx = 1
                     Mid(wwFileName, CInt(i), 1) = " "
@@ -348,7 +348,7 @@ Partial Public Class Form2_Main
 
                 wwx = 0
                 While i <> 0
-                    If Mid(Dir1, CInt(i), 1) = "\" Then
+                    If Mid(Dir1, CInt(i), 1) = C_PathSep Then
 
                         wwx = 1
                         Mid(Dir1, CInt(i), 1) = " "
@@ -566,6 +566,7 @@ Partial Public Class Form2_Main
             BodyTbl(i).Top = Shape1.Top
             BodyTbl(i).Width = Shape1.Width
             BodyTbl(i).Height = Shape1.Height
+            Sw_update = 1
             Call Pic1_Refresh()
 
         End If

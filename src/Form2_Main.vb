@@ -105,6 +105,7 @@ Partial Public Class Form2_Main
             RC = MsgBox("変更データを保存しますか？", MsgBoxStyle.OkCancel + MsgBoxStyle.Question + MsgBoxStyle.Critical + MsgBoxStyle.SystemModal + MsgBoxStyle.MsgBoxSetForeground, "保存")
             ' 1 is the OK result and 2 is Cancel.
             If RC = 1 Then  '保存する
+                Call Write_rtn()
                 Sw_update = 0
             End If
             If RC = 2 Then  '保存しない

@@ -57,7 +57,7 @@ Public Class Form6_Exp
     Private Sub Cbo_exp_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cbo_exp.SelectedIndexChanged
         ' Appends the separator so the file name joins as a child of the folder; this also changes
         ' the shared path value.
-        If Right(Sw_DatPath, 1) <> "\" Then Sw_DatPath = Sw_DatPath & "\"
+        If Strings.Right(Sw_DatPath, 1) <> C_PathSep Then Sw_DatPath = Sw_DatPath & C_PathSep
 
         Select Case Cbo_exp.SelectedIndex
             Case Is = 0

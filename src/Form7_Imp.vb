@@ -158,8 +158,8 @@ Public Class Form7_Imp
 
     ' Adds the missing separator so the file name joins correctly: D:\pop becomes
     ' D:\pop\POPHEAD.CSV.
-    If Strings.Right(Sw_DatPath, 1) <> "\" Then
-      Sw_DatPath = Sw_DatPath & "\"
+    If Strings.Right(Sw_DatPath, 1) <> C_PathSep Then
+      Sw_DatPath = Sw_DatPath & C_PathSep
     End If
 
     Select Case Cbo_imp.SelectedIndex

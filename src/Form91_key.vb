@@ -60,7 +60,7 @@ Public Class Form91_key
         If MSW = 1 Then
         Else
             If Txt3.Text = "" Then
-                lngX = Format(Now, "yyyymmdd")
+                lngX = Format(Now, "yyyyMMdd")
                 SaveSetting("POPn@vi", "PopMain", "Date1", lngX)
                 SaveSetting("POPn@vi", "PopMain", "Index", "0")
 

@@ -158,8 +158,8 @@ Public Class Form93_Option
             If RC = DialogResult.OK Then
                 ' Keeps stored paths ending in "\", like the defaults in Cmd_Syoki. For example,
                 ' "D:\Data" becomes "D:\Data\", while a drive root "C:\" is kept as it is.
-                If Strings.Right(FolderBrowserDialog1.SelectedPath, 1) <> "\" Then
-                    Sw_DatPath = FolderBrowserDialog1.SelectedPath & "\"
+                If Strings.Right(FolderBrowserDialog1.SelectedPath, 1) <> C_PathSep Then
+                    Sw_DatPath = FolderBrowserDialog1.SelectedPath & C_PathSep
                 Else
                     Sw_DatPath = FolderBrowserDialog1.SelectedPath
                 End If
@@ -181,8 +181,8 @@ Public Class Form93_Option
             FolderBrowserDialog1.ShowNewFolderButton = False
             Dim RC As DialogResult = FolderBrowserDialog1.ShowDialog    ' ===キャンセルorその他＝2   戻りコード OK=1
             If RC = DialogResult.OK Then
-                If Strings.Right(FolderBrowserDialog1.SelectedPath, 1) <> "\" Then
-                    Sw_GazPath = FolderBrowserDialog1.SelectedPath & "\"
+                If Strings.Right(FolderBrowserDialog1.SelectedPath, 1) <> C_PathSep Then
+                    Sw_GazPath = FolderBrowserDialog1.SelectedPath & C_PathSep
                 Else
                     Sw_GazPath = FolderBrowserDialog1.SelectedPath
                 End If
@@ -265,11 +265,11 @@ Public Class Form93_Option
             If RC = 6 Then
                 ' The defaults are written to the registry immediately, so Cancel does not undo
                 ' them.
-                SaveSetting("POPn@vi", "PopMain", "DPath", "C:\POPn@vi\DATA\")
-                Sw_DatPath = "C:\POPn@vi\DATA\"
+                SaveSetting("POPn@vi", "PopMain", "DPath", C_DatPath)
+                Sw_DatPath = C_DatPath
                 Txt_DatPath.Text = Sw_DatPath
-                SaveSetting("POPn@vi", "PopMain", "GPath", "C:\POPn@vi\PIC\")
-                Sw_GazPath = "C:\POPn@vi\PIC\"
+                SaveSetting("POPn@vi", "PopMain", "GPath", C_GazPath)
+                Sw_GazPath = C_GazPath
                 Txt_GazPath.Text = Sw_GazPath
                 SaveSetting("POPn@vi", "PopMain", "FONT", "ＭＳ ゴシック")
                 C_Font = "ＭＳ ゴシック"

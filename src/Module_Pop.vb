@@ -7,7 +7,9 @@ Imports System.DotNetBarcode
 Imports System.Runtime.InteropServices
 
 Module Module_Pop
-    Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Sub Sleep(ByVal dwMilliseconds As Long)
+        System.Threading.Thread.Sleep(dwMilliseconds)
+    End Sub
     Public grph As Graphics
     ''' <summary>
     ''' Global Value
@@ -31,6 +33,13 @@ Module Module_Pop
     Public Const intSplit As Integer = 4
 
     Public sqlDb(3) As MDBDB.MDBDB
+    ' The default folders: POPn@vi on drive C:, or in the user's home folder where there is no
+    ' drive C:. Folder paths end in the platform's path separator, C_PathSep.
+    Public ReadOnly C_PathSep As String = System.IO.Path.DirectorySeparatorChar
+    Public ReadOnly C_PopPath As String = System.IO.Path.Combine(If(System.IO.Directory.Exists("C:\"), "C:\", _
+        Environment.GetFolderPath(Environment.SpecialFolder.UserProfile)), "POPn@vi")
+    Public ReadOnly C_DatPath As String = System.IO.Path.Combine(C_PopPath, "DATA") & C_PathSep
+    Public ReadOnly C_GazPath As String = System.IO.Path.Combine(C_PopPath, "PIC") & C_PathSep
     Public C_Font As String = "MS UI Gothic"
     Public C_Barchar As Integer = 0
 #End Region
@@ -42,7 +51,7 @@ Module Module_Pop
     Public DB_File_Name_Nm As String
 
     ''Sql Command
-    Public sqlCmd As OleDb.OleDbCommand
+    Public sqlCmd As Mono.Data.Sqlite.SqliteCommand
 
     ''Data Set
     Public datSet0 As DataSet
@@ -349,24 +358,24 @@ Module Module_Pop
         'Main_menu
         Sw_DatPath = GetSetting(REG_KEY, "PopMain", "DPath", "")
         If Sw_DatPath = "" Then
-            SaveSetting(REG_KEY, "PopMain", "DPath", "C:\POPn@vi\DATA\")
-            Sw_DatPath = "C:\POPn@vi\DATA\"
+            SaveSetting(REG_KEY, "PopMain", "DPath", C_DatPath)
+            Sw_DatPath = C_DatPath
         End If
 
         ' Paths always end in a backslash, so a file name can be appended directly.
-        If Right(Sw_DatPath, 1) <> "\" Then
-            Sw_DatPath = Sw_DatPath & "\"
+        If Right(Sw_DatPath, 1) <> C_PathSep Then
+            Sw_DatPath = Sw_DatPath & C_PathSep
         End If
 
 
         Sw_GazPath = GetSetting(REG_KEY, "PopMain", "GPath", "")
         If Sw_GazPath = "" Then
-            SaveSetting(REG_KEY, "PopMain", "GPath", "C:\POPn@vi\PIC\")
-            Sw_GazPath = "C:\POPn@vi\PIC\"
+            SaveSetting(REG_KEY, "PopMain", "GPath", C_GazPath)
+            Sw_GazPath = C_GazPath
         End If
 
-        If Right(Sw_GazPath, 1) <> "\" Then
-            Sw_GazPath = Sw_GazPath & "\"
+        If Right(Sw_GazPath, 1) <> C_PathSep Then
+            Sw_GazPath = Sw_GazPath & C_PathSep
         End If
 
 
@@ -410,11 +419,22 @@ Module Module_Pop
         C_Barchar = GetSetting(REG_KEY, "PopMain", "BARCHAR", "9")
         If C_Barchar = "9" Then
             SaveSetting(REG_KEY, "PopMain", "BARCHAR", "0")
+            C_Barchar = 0
         End If
         Sw_Waku = GetSetting(REG_KEY, "PopMain", "WAKU", "9")
         If Sw_Waku = "9" Then
             SaveSetting(REG_KEY, "PopMain", "WAKU", "1")
+            Sw_Waku = 1
         End If
+
+        ' Date1 is the trial's start date (yyyyMMdd), stored on the first start. SV_DATE3 is the
+        ' number of days since then.
+        Dim strDate1 As String = GetSetting(REG_KEY, "PopMain", "Date1", "0")
+        If strDate1 = "0" Then
+            strDate1 = Format(Now, "yyyyMMdd")
+            SaveSetting(REG_KEY, "PopMain", "Date1", strDate1)
+        End If
+        SV_DATE3 = DateDiff(DateInterval.Day, DateSerial(Val(Left(strDate1, 4)), Val(Mid(strDate1, 5, 2)), Val(Mid(strDate1, 7, 2))), Today)
 
     End Sub
 
@@ -869,17 +889,17 @@ Module Module_Pop
         Dim folder As String
 
         Try
-            MkDir("C:\POPn@vi")
+            MkDir(C_PopPath)
         Catch ex As Exception
 
         End Try
         Try
-            MkDir("C:\POPn@vi\DATA")
+            MkDir(C_DatPath)
         Catch ex As Exception
 
         End Try
         Try
-            MkDir("C:\POPn@vi\PIC")
+            MkDir(C_GazPath)
         Catch ex As Exception
 
         End Try
@@ -887,8 +907,8 @@ Module Module_Pop
 
         Try
             ''ファイルを複写する
-            FileCopy(folder & "\POP見本.mdb", "C:\POPn@vi\DATA\POP見本.mdb")
-            FileCopy(folder & "\hanbg.jpg", "C:\POPn@vi\PIC\hanbg.jpg")
+            FileCopy(folder & C_PathSep & "POP見本.mdb", C_DatPath & "POP見本.mdb")
+            FileCopy(folder & C_PathSep & "hanbg.jpg", C_GazPath & "hanbg.jpg")
 
         Catch ex As Exception
         End Try
@@ -1591,7 +1611,7 @@ Module Module_Pop
             ' The date is an eight-digit yyyyMMdd number written to the update column. CreateDate
             ' is written back unchanged.
             lngToday = CInt(Format(Now, "yyyyMMdd"))
-            If UCase(Right(DB_File_Name, 10)) = "\POPDB.MDB" Then
+            If UCase(Right(DB_File_Name, 10)) = C_PathSep & "POPDB.MDB" Then
                 MsgBox("このファイルには書込み禁止です！(PopDB.Mdb)", MsgBoxStyle.Exclamation, "保存")
                 Exit Sub
             End If

@@ -1,0 +1,41 @@
+-- Schema of a PopNv data file (PopDB.mdb, the empty template, and every *.mdb made from it).
+CREATE TABLE ヘッダファイル (
+    POP番号 INTEGER,
+    POP名 TEXT,
+    プリンタ TEXT,
+    用紙サイズ INTEGER,
+    縦横 INTEGER,
+    ホッパー INTEGER,
+    倍率 INTEGER,
+    列数 INTEGER,
+    行数 INTEGER,
+    調整横 INTEGER,
+    調整縦 INTEGER,
+    作成日 INTEGER,
+    更新日 INTEGER
+);
+CREATE TABLE ボディファイル (
+    POP番号 INTEGER,
+    項目番号 INTEGER,
+    テキスト TEXT,
+    属性 INTEGER,
+    色 INTEGER,
+    色1 INTEGER,
+    フォント TEXT,
+    太字 INTEGER,
+    斜体 INTEGER,
+    打消 INTEGER,
+    下線 INTEGER,
+    枠左 REAL,
+    枠上 REAL,
+    枠幅 REAL,
+    枠高 REAL,
+    位置 INTEGER,
+    角度 REAL,
+    影横 INTEGER,
+    影縦 INTEGER,
+    縁幅 INTEGER,
+    全体 INTEGER,
+    画像ファイル TEXT,
+    バーコード INTEGER
+);
