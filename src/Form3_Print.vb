@@ -16,6 +16,8 @@ Public Class Form3_Print
                 rpt.PageSettings.PaperWidth = PrnTbl(Sw_Opt1 + 1).Height / 100
                 rpt.PageSettings.PaperHeight = PrnTbl(Sw_Opt1 + 1).Width / 100
             End If
+            ' The report draws the card at print scale while Sw_Preview is 1.
+            Sw_Preview = 1
             rpt.Run()
             Pic_Page.Image = rpt.Document.Pages(0)
         Catch ex As Exception

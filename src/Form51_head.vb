@@ -140,7 +140,7 @@ Public Class Form51_head
                         strSQL += CNull(DataGridView1(9, i - 1).Value, 0) & ","
                         strSQL += CNull(DataGridView1(10, i - 1).Value, 0) & ","
                         strSQL += CNull(DataGridView1(11, i - 1).Value, 0) & ","
-                        strSQL += CNull(DataGridView1(12, i - 1).Value, 0)
+                        strSQL &= CNull(DataGridView1(12, i - 1).Value, 0)
                         strSQL += ")"
 
                         sqlCmd = sqlDb(0).sqlExecute(0, strSQL)

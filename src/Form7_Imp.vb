@@ -190,7 +190,7 @@ Public Class Form7_Imp
     Dim FILENAME As String
     FILENAME = Me.Txt_imp_file.Text
     ' ファイル読込(エンコ－ド指定オ－バ－ロ－ド)
-    Dim sr As New System.IO.StreamReader(FILENAME, System.Text.Encoding.Default)
+    Dim sr As New System.IO.StreamReader(FILENAME, System.Text.Encoding.GetEncoding("shift_jis"))
 
     'コネクション設定
     sqlDb(0) = New MDBDB.MDBDB(0, DB_File_Name)
@@ -355,7 +355,7 @@ Public Class Form7_Imp
     Dim FILENAME As String
     FILENAME = Me.Txt_imp_file.Text
     ' ファイル読込(エンコ－ド指定オ－バ－ロ－ド)
-    Dim sr As New System.IO.StreamReader(FILENAME, System.Text.Encoding.Default)
+    Dim sr As New System.IO.StreamReader(FILENAME, System.Text.Encoding.GetEncoding("shift_jis"))
 
     'コネクション設定
     sqlDb(0) = New MDBDB.MDBDB(0, DB_File_Name)

@@ -144,6 +144,11 @@ Public Class Form93_Option
 
     End Sub
 
+    ' 取消: closes the form; only Cmd_OK writes the edits.
+    Private Sub Cmd_CAN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_CAN.Click
+        Me.Close()
+    End Sub
+
     Private Sub Cmd_Ref_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Ref.Click
         Try
             ' An empty SelectedPath lets the dialog open at its default location.

@@ -1210,6 +1210,9 @@ Module Module_Pop
             ' lab_ix is the module-level index that Moji_DotSet_rtn reads, so the loop has to run
             ' on it and not on a local.
             For lab_ix = 1 To Body_Max
+                ' Clears the scale left by the previous item, so each item starts from an identity
+                ' transform (Mono measures text through the transform).
+                grph.ResetTransform()
                 strTxt = BodyTbl(lab_ix).Txt
                 If Trim(BodyTbl(lab_ix).Font) = "" Then
                     strFont = C_Font
@@ -1349,9 +1352,6 @@ Module Module_Pop
                 grph.SmoothingMode = SmoothingMode.HighQuality
                 grph.CompositingQuality = CompositingQuality.HighQuality
                 strPic = CNull(BodyTbl(lab_ix).Pic, "")
-                ' Clears the scale left by the previous item, so each item starts from an identity
-                ' transform.
-                grph.ResetTransform()
                 ' After ScaleTransform every coordinate is divided by the same factor, so the item
                 ' lands at its unscaled place once the transform multiplies it back. Example:
                 ' pLeft 100 with sngRituX 2 becomes 50 and is drawn at 100. Pictures are never

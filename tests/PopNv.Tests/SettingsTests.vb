@@ -1,0 +1,69 @@
+''' <summary>
+''' Job 10, settings, and job 11, the help menu.
+''' </summary>
+Public Class SettingsTests
+    <Fact>
+    Public Sub Options_are_saved_on_OK_and_reset_at_once()
+        Dim main As Form2_Main = OpenWithNext(CopySample("opt.mdb"))
+        Try
+            main.Menu_Opt.PerformClick()
+            Dim opt As Form93_Option = Application.OpenForms.OfType(Of Form93_Option)().Single()
+            opt.Txt_MdbTime.Text = "5"
+            opt.Chk_Barchar.Checked = True
+            opt.Chk_Jikai.Checked = False
+            opt.Txt_DatPath.Text = C_PopPath
+            opt.Cmd_OK.PerformClick()
+            Assert.True(opt.IsDisposed)
+            Assert.Equal({"5", "1", "0", C_PopPath}, {GetSetting("POPn@vi", "PopMain", "MDBTIME", ""), GetSetting("POPn@vi", "PopMain", "BARCHAR", ""),
+                                                      GetSetting("POPn@vi", "PopMain", "NextDisp", ""), GetSetting("POPn@vi", "PopMain", "DPath", "")})
+
+            opt = New Form93_Option
+            opt.Show()
+            Assert.Equal("5", opt.Txt_MdbTime.Text)
+            Assert.True(opt.Chk_Barchar.Checked)
+            Assert.Equal(C_PopPath & C_PathSep, opt.Txt_DatPath.Text)
+            Dim shown As List(Of String) = Answering(Sub() opt.Cmd_Syoki.PerformClick(), DialogResult.Yes)
+            Assert.Equal("すべての設定を初期値にしますか？", shown(0))
+            Assert.Equal({"0", "1", C_DatPath}, {GetSetting("POPn@vi", "PopMain", "BARCHAR", ""), GetSetting("POPn@vi", "PopMain", "NextDisp", ""),
+                                                 GetSetting("POPn@vi", "PopMain", "DPath", "")})
+            opt.Txt_MdbTime.Text = "9"
+            opt.Cmd_CAN.PerformClick()
+            Assert.True(opt.IsDisposed)
+            Assert.Equal("5", GetSetting("POPn@vi", "PopMain", "MDBTIME", ""))
+        Finally
+            SaveSetting("POPn@vi", "PopMain", "MDBTIME", "3")
+            SaveSetting("POPn@vi", "PopMain", "DPath", C_DatPath)
+            SaveSetting("POPn@vi", "PopMain", "NextDisp", "1")
+            SaveSetting("POPn@vi", "PopMain", "BARCHAR", "0")
+            Init_rtn()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Folder_menu_makes_the_folders_again()
+        Dim main As Form2_Main = OpenWithNext(CopySample("folder.mdb"))
+        IO.Directory.Delete(C_GazPath, True)
+        main.Menu_Folder.PerformClick()
+        Assert.True(IO.File.Exists(C_GazPath & "hanbg.jpg"))
+    End Sub
+
+    <Fact>
+    Public Sub Help_menu_windows_open_and_the_help_viewer_does_not_end_the_program()
+        Dim main As Form2_Main = OpenWithNext(CopySample("help.mdb"))
+        Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", "false")
+        Answering(Sub() main.Menu_Help.PerformClick(), DialogResult.OK)
+        Answering(Sub() main.Menu_User.PerformClick(), DialogResult.Cancel)
+        main.Menu_User2.PerformClick()
+        Dim key2 As Form92_key2 = Application.OpenForms.OfType(Of Form92_key2)().Single()
+        key2.Cmd_OK.PerformClick()
+        Assert.True(key2.IsDisposed)
+        Try
+            main.Menu_Syoki.PerformClick()
+            Assert.Equal(1, Sw_Kidou_Menu)
+            Assert.True(StartScreen().Visible)
+            Assert.False(main.IsDisposed)
+        Finally
+            Sw_Kidou_Menu = 0
+        End Try
+    End Sub
+End Class
