@@ -412,6 +412,8 @@ DBMDB_Disp_Rtn_loop:
         ' Modify 92/01/20 Ver1.09
         ' 登録
         '******************************************************
+        SaveSetting("POPn@vi", "PopMain", "DPath", Sw_DatPath)
+        SaveSetting("POPn@vi", "PopMain", "GPath", Sw_GazPath)
     End Sub
 
     Private Sub ListView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.DoubleClick
@@ -586,6 +588,9 @@ DBMDB_Disp_Rtn_loop:
                     Sw_DatPath = FolderBrowserDialog1.SelectedPath
                 End If
                 Txt_DatPath.Text = Sw_DatPath
+                ' The list shows the files of the folder just picked.
+                ListView1.Clear()
+                MDB_Disp_Rtn()
                 Exit Sub
             End If
             Exit Sub

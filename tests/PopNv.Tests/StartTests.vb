@@ -48,6 +48,27 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub Folder_picked_with_detail_is_listed_opened_and_kept()
+        Dim other As String = C_PopPath & C_PathSep & "other"
+        IO.Directory.CreateDirectory(other)
+        IO.File.Copy(IO.Path.Combine(AppDir, "POP見本.mdb"), other & C_PathSep & "o.mdb", True)
+        Try
+            Dim f As New Form1_Open
+            f.Show()
+            Answering(Sub() f.Cmd_Ref.PerformClick(), New Action(Of CommonDialog)(Sub(d) CType(d, FolderBrowserDialog).SelectedPath = other))
+            Assert.Equal(other & C_PathSep, Sw_DatPath)
+            Assert.Equal({"o.mdb"}, f.ListView1.Items.Cast(Of ListViewItem)().Select(Function(x) x.Text).ToArray())
+            f.Cmd_Next.PerformClick()
+            Assert.Equal(other & C_PathSep & "o.mdb", DB_File_Name)
+            Assert.Equal(other & C_PathSep, GetSetting("POPn@vi", "PopMain", "DPath", ""))
+            f.Close()
+        Finally
+            SaveSetting("POPn@vi", "PopMain", "DPath", C_DatPath)
+            StartScreen().Cmd_Syoki.PerformClick()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub A_stored_folder_wins_and_gets_its_separator()
         Try
             SaveSetting("POPn@vi", "PopMain", "DPath", C_PopPath)
