@@ -4,6 +4,10 @@ Public Class Form92_key2
     End Sub
 
     Private Sub Cmd_Web_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Web.Click
-        System.Diagnostics.Process.Start("http://www.popvendor.example/torokupop.htm")
+        ' The platform's browser opens the page (xdg-open here); with none to be had the window stays.
+        Try
+            System.Diagnostics.Process.Start("http://www.popvendor.example/torokupop.htm")
+        Catch ex As Exception
+        End Try
     End Sub
 End Class

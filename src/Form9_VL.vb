@@ -44,7 +44,11 @@ Public Class Form9_VL
     End Sub
 
     Private Sub Cmd_Web_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Web.Click
-        System.Diagnostics.Process.Start("http://www.popsoft.example/")
+        ' The platform's browser opens the page (xdg-open here); with none to be had the window stays.
+        Try
+            System.Diagnostics.Process.Start("http://www.popsoft.example/")
+        Catch ex As Exception
+        End Try
     End Sub
 
 End Class
