@@ -90,7 +90,7 @@ Partial Public Class Form2_Main
         wwDir = wwFileName
 
 
-        ' Working from the last character back, this blanks each character until a backslash is
+        ' Working from the last character back, this blanks each character until a separator is
         ' hit, so RTrim leaves the folder part, e.g. "C:\pop\a.mdb" becomes "C:\pop\".
         While Not (i = 0 Or wwx = 1)
             If Mid(wwDir, CInt(i), 1) = C_PathSep Then 'ディレクトリセパレータ(\)を返す。ﾌｧｲﾙ名前を取られると出てこない
@@ -131,8 +131,8 @@ Partial Public Class Form2_Main
             ww_Ntdir = ""
             i = Len(DB_File_Name)
 
-            ' Collects the characters after the last backslash, e.g. "D:\x\b.mdb" gives "b.mdb"; a
-            ' path with no backslash is taken whole.
+            ' Collects the characters after the last separator, e.g. "D:\x\b.mdb" gives "b.mdb"; a
+            ' path with no separator is taken whole.
             While i >= 1
                 If Mid(DB_File_Name, CInt(i), 1) = C_PathSep Then 'ディレクトリセパレータ(\)を返す。ﾌｧｲﾙ名前を取られると出てこない
                     Exit While
@@ -216,7 +216,7 @@ Partial Public Class Form2_Main
         wwFileName = ""
         ww_Ntdir = ""
 
-        ' A trailing backslash is added only when missing, so names are never joined without a
+        ' A trailing separator is added only when missing, so names are never joined without a
         ' separator.
         If Microsoft.VisualBasic.Right(Sw_DatPath, 1) = C_PathSep Then
             wwFilePath_sv = Sw_DatPath
@@ -265,7 +265,7 @@ Partial Public Class Form2_Main
             DB_File_Name = wwDir
 
 
-            ' Blanks the last backslash and everything before it, so Trim leaves just the file
+            ' Blanks the last separator and everything before it, so Trim leaves just the file
             ' name, e.g. "D:\pop\a.mdb" gives "a.mdb".
             i = Len(wwDir)
             wwFileName = wwDir

@@ -362,7 +362,8 @@ Module Module_Pop
             Sw_DatPath = C_DatPath
         End If
 
-        ' Paths always end in a backslash, so a file name can be appended directly.
+        ' Paths always end in the path separator (C_PathSep), so a file name can be appended
+        ' directly.
         If Right(Sw_DatPath, 1) <> C_PathSep Then
             Sw_DatPath = Sw_DatPath & C_PathSep
         End If

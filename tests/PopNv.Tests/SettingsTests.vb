@@ -48,13 +48,15 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub Help_menu_windows_open_and_the_help_viewer_does_not_end_the_program()
+    Public Sub Help_menu_windows_open_and_neither_help_nor_web_page_ends_the_program()
         Dim main As Form2_Main = OpenWithNext(CopySample("help.mdb"))
         Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", "false")
         Answering(Sub() main.Menu_Help.PerformClick(), DialogResult.OK)
         Answering(Sub() main.Menu_User.PerformClick(), DialogResult.Cancel)
         main.Menu_User2.PerformClick()
         Dim key2 As Form92_key2 = Application.OpenForms.OfType(Of Form92_key2)().Single()
+        key2.Cmd_Web.PerformClick()
+        Assert.False(key2.IsDisposed)
         key2.Cmd_OK.PerformClick()
         Assert.True(key2.IsDisposed)
         Try
