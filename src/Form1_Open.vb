@@ -26,7 +26,7 @@ Public Class Form1_Open
             Cursor = Cursors.Default
         End Try
     End Sub
-    Private Sub AllRefresh()
+    Friend Sub AllRefresh()
         '---------------------------
         ' PCIDチェックおよび試用チェック
         '---------------------------
@@ -37,7 +37,10 @@ Public Class Form1_Open
         ' MultiStart Check
         '-------------------------------------------------------------------
 
-        If Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName).Length > 1 Then
+        ' Mono lists the other copies under the runtime's name, with the program on their command line.
+        If Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName).Length > 1 Or _
+           Array.FindAll(Process.GetProcessesByName(IO.Path.GetFileNameWithoutExtension(Process.GetCurrentProcess.MainModule.FileName)), _
+               Function(p) IO.File.Exists("/proc/" & p.Id & "/cmdline") AndAlso IO.File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(Process.GetCurrentProcess.MainModule.ModuleName)).Length > 0 Then
             'APP多重チェックして多重起動ならダイアログ表示後終了
             MsgBox("このソフトを複数起動することはできません。", vbExclamation + vbSystemModal + vbMsgBoxSetForeground, vbNullString)
             Me.Close()
@@ -119,13 +122,14 @@ Public Class Form1_Open
             ' directly.
             If Sw_Jikai = "0" Then
                 Me.WindowState = FormWindowState.Minimized
+                Read_Printer_Rtn() ' the editor's paper list needs the printer's sizes
                 Call ToMainForm()
             End If
         End If
         Sw_Next = 0
         'Ver2.0
         Dim e_thread1 As New System.Threading.Thread(New System.Threading.ThreadStart(AddressOf Read_Printer_Rtn))
-        e_thread1.Start()
+        If Sw_Printer = 0 Then e_thread1.Start()
         'Ver2.0
     End Sub
 
@@ -195,7 +199,7 @@ DBMDB_Disp_Rtn_loop:
         Next
 
         'Ver2.4.1
-        ListView1.Items.Clear()
+        ListView1.Clear()
         With ListView1
             .BeginUpdate()
 
@@ -506,7 +510,7 @@ DBMDB_Disp_Rtn_loop:
 
         Next i
 
-        SaveFileDialog1.Filter = "データベース(.mdb)|*.MDB"
+        SaveFileDialog1.Filter = "データベース(.mdb)|*.mdb"
         SaveFileDialog1.FilterIndex = 1
 
         SaveFileDialog1.FileName = File_Name
@@ -589,7 +593,6 @@ DBMDB_Disp_Rtn_loop:
                 End If
                 Txt_DatPath.Text = Sw_DatPath
                 ' The list shows the files of the folder just picked.
-                ListView1.Clear()
                 MDB_Disp_Rtn()
                 Exit Sub
             End If

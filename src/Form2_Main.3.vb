@@ -103,7 +103,7 @@ Partial Public Class Form2_Main
 
         wwDir = RTrim(wwDir)
 
-        SaveFileDialog1.Filter = "データベース(.mdb)" + "|*.MDB"
+        SaveFileDialog1.Filter = "データベース(.mdb)" + "|*.mdb"
         SaveFileDialog1.FilterIndex = 1                          '最初に表示するファイルの最初に表示するファイル
         SaveFileDialog1.FileName = DB_File_Name
 
@@ -241,7 +241,7 @@ Partial Public Class Form2_Main
         Next
 
 
-        SaveFileDialog1.Filter = "データベース(.mdb)" + "|*.MDB"
+        SaveFileDialog1.Filter = "データベース(.mdb)" + "|*.mdb"
         SaveFileDialog1.FilterIndex = 1                             '最初に表示するファイルの最初に表示するファイル
         SaveFileDialog1.FileName = wwFileName
         SaveFileDialog1.InitialDirectory = Sw_DatPath
@@ -322,7 +322,7 @@ Partial Public Class Form2_Main
         ' Any exception in opening or displaying is caught and dropped with no message, and then
         ' the cursor reset further down is skipped.
         Try
-            OpenFileDialog1.Filter = "データベース(.mdb)" + "|*.MDB"
+            OpenFileDialog1.Filter = "データベース(.mdb)" + "|*.mdb"
             OpenFileDialog1.FilterIndex = 1                          '最初に表示するファイルの最初に表示するファイル
             OpenFileDialog1.InitialDirectory = Sw_DatPath
             OpenFileDialog1.Multiselect = False                        '１ファイル選択 True if the user can select multiple items; otherwise, False. The default is False

@@ -405,12 +405,13 @@ Partial Public Class Form2_Main
     End Sub
 
     ''' <summary>
-    ''' 初期画面表示: back to the start screen; Sw_Kidou_Menu = 1 tells it that it was called from
-    ''' the menu.
+    ''' 初期画面表示: back to the start screen, listed anew; Sw_Kidou_Menu = 1 tells it that it was
+    ''' called from the menu.
     ''' </summary>
     Private Sub Menu_Syoki_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Menu_Syoki.Click
         Sw_Kidou_Menu = 1
         Form1_Open.Show()
+        Form1_Open.AllRefresh()
         Form1_Open.WindowState = FormWindowState.Normal
         Form1_Open.Activate()
     End Sub

@@ -36,6 +36,7 @@ Public Class FileTests
         CopySample("second.mdb")
         Execute(Sw_DatPath & "second.mdb", "UPDATE ヘッダファイル SET POP名 = '二番' WHERE POP番号 = 1")
         Answering(Sub() main.Menu_Open.PerformClick(), Sw_DatPath & "second.mdb")
+        Assert.Contains("second.mdb", Listed)
         Assert.Equal("second.mdb", DB_File_Name_Nm)
         Assert.Equal(Sw_DatPath & "second.mdb", DB_File_Name)
         Assert.Equal("二番", main.ListView_List.Items(0).SubItems(1).Text)

@@ -7,6 +7,8 @@ Imports System.Reflection
 ''' </summary>
 Module Helpers
     Public ReadOnly AppDir As String = IO.Path.GetDirectoryName(GetType(Form1_Open).Assembly.Location)
+    ' The names the last file dialog answered by Answering listed under its filter.
+    Public Listed As New List(Of String)
 
     ' Shows the start screen and waits until it has read the printer's paper sizes.
     Function StartScreen() As Form1_Open
@@ -105,8 +107,8 @@ Module Helpers
     ''' <summary>
     ''' Runs action and answers each modal window it opens in turn: a message box or a dialog with
     ''' the next DialogResult of answers, a file dialog with the next String (a path, chosen with its
-    ''' OK button), a dialog with the next Action(Of CommonDialog) (run on it before OK). Returns the
-    ''' texts of the message boxes.
+    ''' OK button, after Listed takes the names it lists), a dialog with the next Action(Of CommonDialog)
+    ''' (run on it before OK). Returns the texts of the message boxes.
     ''' </summary>
     Function Answering(ByVal action As Action, ByVal ParamArray answers As Object()) As List(Of String)
         Dim shown As New List(Of String)
@@ -129,6 +131,7 @@ Module Helpers
                         Exit For
                     ElseIf TypeOf answer Is String Then
                         Dim dlg As Object = f.GetType().GetField("owner", flags).GetValue(f)
+                        Listed = CType(GetType(FileDialog).GetField("mwfFileView", flags).GetValue(dlg), ListView).Items.Cast(Of ListViewItem)().Select(Function(x) x.Text).ToList()
                         CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dlg), ComboBox).Text = CStr(answer)
                         n += 1
                         CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dlg), Button).PerformClick()

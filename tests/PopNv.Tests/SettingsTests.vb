@@ -50,8 +50,19 @@ Public Class SettingsTests
     <Fact>
     Public Sub Help_menu_windows_open_and_neither_help_nor_web_page_ends_the_program()
         Dim main As Form2_Main = OpenWithNext(CopySample("help.mdb"))
-        Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", "false")
+        ' The help file beside the program is a compiled one (ITSF), and Help hands its name to the
+        ' viewer that MONO_HELP_VIEWER names, here a script that writes down what it was given.
+        Assert.Equal("ITSF", Text.Encoding.ASCII.GetString(IO.File.ReadAllBytes(IO.Path.Combine(AppDir, "POPHelp.chm")), 0, 4))
+        Dim viewer As String = IO.Path.Combine(C_PopPath, "viewer.sh")
+        IO.File.WriteAllText(viewer, "#!/bin/sh" & vbLf & "echo ""$1"" > """ & viewer & ".txt""" & vbLf)
+        Process.Start("chmod", "+x """ & viewer & """").WaitForExit()
+        Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", viewer)
         Answering(Sub() main.Menu_Help.PerformClick(), DialogResult.OK)
+        For i As Integer = 1 To 50
+            If IO.File.Exists(viewer & ".txt") Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.Equal("POPHelp.chm" & vbLf, IO.File.ReadAllText(viewer & ".txt"))
         Answering(Sub() main.Menu_User.PerformClick(), DialogResult.Cancel)
         main.Menu_User2.PerformClick()
         Dim key2 As Form92_key2 = Application.OpenForms.OfType(Of Form92_key2)().Single()
@@ -60,9 +71,13 @@ Public Class SettingsTests
         key2.Cmd_OK.PerformClick()
         Assert.True(key2.IsDisposed)
         Try
+            ' The start screen comes back listing the files made since it was shown (help.mdb), in
+            ' its one column.
             main.Menu_Syoki.PerformClick()
             Assert.Equal(1, Sw_Kidou_Menu)
             Assert.True(StartScreen().Visible)
+            Assert.Contains("help.mdb", StartScreen().ListView1.Items.Cast(Of ListViewItem)().Select(Function(x) x.Text))
+            Assert.Equal(1, StartScreen().ListView1.Columns.Count)
             Assert.False(main.IsDisposed)
         Finally
             Sw_Kidou_Menu = 0

@@ -87,10 +87,17 @@ Public Class StartTests
             f.Chk_Jikai.Checked = False
             OpenWithNext(CopySample("jikai.mdb"))
             Assert.Equal("0", GetSetting("POPn@vi", "PopMain", "NextDisp", ""))
+            ' A new start with no paper sizes read yet: the editor it opens lists the printer's.
+            Sw_update = 0
+            Editor().Dispose()
+            Prn_Max = 0
+            Erase PrnTbl
             Dim again As New Form1_Open
             again.Show()
             Assert.False(again.Chk_Jikai.Checked)
             Assert.True(Editor().Visible)
+            Assert.True(Prn_Max > 0)
+            Assert.Equal(Prn_Max, Editor().Cbo_Paper.Items.Count)
             again.Close()
         Finally
             SaveSetting("POPn@vi", "PopMain", "NextDisp", "1")
@@ -132,6 +139,61 @@ Public Class StartTests
             Init_rtn()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub A_second_start_says_so_and_ends_while_the_first_keeps_running()
+        Dim before As Integer = Shown("次へ").Count
+        Dim first As Process = StartCopy()
+        Dim second As Process = Nothing
+        Try
+            Assert.True(WaitFor(Function() Shown("次へ").Count > before))
+            second = StartCopy()
+            Assert.True(WaitFor(Function() Shown("OK").Count > 0))
+            Assert.False(second.HasExited)
+            Dim ok As Point = Shown("OK")(0)
+            Sh("xdotool mousemove " & ok.X & " " & ok.Y & " click 1")
+            Assert.True(second.WaitForExit(10000))
+            Assert.False(first.HasExited)
+        Finally
+            For Each p As Process In {first, second}
+                If p IsNot Nothing AndAlso Not p.HasExited Then p.Kill()
+            Next
+        End Try
+    End Sub
+
+    ' Starts the program in a process of its own, as the README does.
+    Private Function StartCopy() As Process
+        Return Process.Start(New ProcessStartInfo("mono", "PopNv.exe") With {.WorkingDirectory = AppDir, .UseShellExecute = False})
+    End Function
+
+    Private Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
+        For i As Integer = 1 To 300
+            If condition() Then Return True
+            Threading.Thread.Sleep(100)
+        Next
+        Return False
+    End Function
+
+    ' Runs a shell command and returns its output; its errors (a window gone while it looks) are
+    ' dropped.
+    Private Function Sh(ByVal command As String) As String
+        Dim p As Process = Process.Start(New ProcessStartInfo("/bin/sh", "-c '" & command & " 2>/dev/null'") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim output As String = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return output
+    End Function
+
+    ' The centres of the shown X windows named name: under Mono each control is a window named by
+    ' its text.
+    Private Function Shown(ByVal name As String) As List(Of Point)
+        Dim found As New List(Of Point)
+        For Each m As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(Sh("xwininfo -root -tree"), "(0x[0-9a-f]+) ""(.*)"": .* (\d+)x(\d+)[+-]\d+[+-]\d+ +\+(-?\d+)\+(-?\d+)")
+            If m.Groups(2).Value = name AndAlso Sh("xwininfo -id " & m.Groups(1).Value).Contains("IsViewable") Then
+                found.Add(New Point(CInt(m.Groups(5).Value) + CInt(m.Groups(3).Value) \ 2, CInt(m.Groups(6).Value) + CInt(m.Groups(4).Value) \ 2))
+            End If
+        Next
+        Return found
+    End Function
 
     ' Starts a new start screen with the trial begun days ago, answering its message box.
     Private Function StartAfter(ByVal days As Integer, ByRef f As Form1_Open, ByVal answer As DialogResult) As List(Of String)
