@@ -14,11 +14,17 @@ Module Helpers
     Function StartScreen() As Form1_Open
         Dim f As Form1_Open = Global.PopNv.My.MyProject.Forms.Form1_Open
         f.Show()
-        For i As Integer = 1 To 100
-            If Sw_Printer = 1 Then Exit For
+        WaitFor(Function() Sw_Printer = 1)
+        Return f
+    End Function
+
+    ' Waits until condition holds, for 30 seconds at most; says whether it came to hold.
+    Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
+        For i As Integer = 1 To 300
+            If condition() Then Return True
             Threading.Thread.Sleep(100)
         Next
-        Return f
+        Return False
     End Function
 
     Function Editor() As Form2_Main

@@ -58,10 +58,7 @@ Public Class SettingsTests
         Process.Start("chmod", "+x """ & viewer & """").WaitForExit()
         Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", viewer)
         Answering(Sub() main.Menu_Help.PerformClick(), DialogResult.OK)
-        For i As Integer = 1 To 50
-            If IO.File.Exists(viewer & ".txt") Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
+        Assert.True(WaitFor(Function() IO.File.Exists(viewer & ".txt")))
         Assert.Equal("POPHelp.chm" & vbLf, IO.File.ReadAllText(viewer & ".txt"))
         Answering(Sub() main.Menu_User.PerformClick(), DialogResult.Cancel)
         main.Menu_User2.PerformClick()

@@ -166,14 +166,6 @@ Public Class StartTests
         Return Process.Start(New ProcessStartInfo("mono", "PopNv.exe") With {.WorkingDirectory = AppDir, .UseShellExecute = False})
     End Function
 
-    Private Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
-        For i As Integer = 1 To 300
-            If condition() Then Return True
-            Threading.Thread.Sleep(100)
-        Next
-        Return False
-    End Function
-
     ' Runs a shell command and returns its output; its errors (a window gone while it looks) are
     ' dropped.
     Private Function Sh(ByVal command As String) As String
