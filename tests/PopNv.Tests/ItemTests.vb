@@ -158,7 +158,7 @@ Public Class ItemTests
         main.chkWaku.Checked = False
         Redraw(main)
         Assert.Equal(0, Pixels(CType(main.Pic1.BackgroundImage, Bitmap), New Rectangle(0, 0, C_PA_X, C_PA_Y), frame))
-        Assert.Equal("0", GetSetting("POPn@vi", "PopMain", "WAKU", ""))
+        Assert.Equal("0", GetSetting(REG_KEY, "PopMain", "WAKU", ""))
         main.chkWaku.Checked = True
         Redraw(main)
         Assert.True(Pixels(CType(main.Pic1.BackgroundImage, Bitmap), New Rectangle(0, 0, C_PA_X, C_PA_Y), frame) > 100)

@@ -14,8 +14,8 @@ Public Class SettingsTests
             opt.Txt_DatPath.Text = C_PopPath
             opt.Cmd_OK.PerformClick()
             Assert.True(opt.IsDisposed)
-            Assert.Equal({"5", "1", "0", C_PopPath}, {GetSetting("POPn@vi", "PopMain", "MDBTIME", ""), GetSetting("POPn@vi", "PopMain", "BARCHAR", ""),
-                                                      GetSetting("POPn@vi", "PopMain", "NextDisp", ""), GetSetting("POPn@vi", "PopMain", "DPath", "")})
+            Assert.Equal({"5", "1", "0", C_PopPath}, {GetSetting(REG_KEY, "PopMain", "MDBTIME", ""), GetSetting(REG_KEY, "PopMain", "BARCHAR", ""),
+                                                      GetSetting(REG_KEY, "PopMain", "NextDisp", ""), GetSetting(REG_KEY, "PopMain", "DPath", "")})
 
             opt = New Form93_Option
             opt.Show()
@@ -24,17 +24,17 @@ Public Class SettingsTests
             Assert.Equal(C_PopPath & C_PathSep, opt.Txt_DatPath.Text)
             Dim shown As List(Of String) = Answering(Sub() opt.Cmd_Syoki.PerformClick(), DialogResult.Yes)
             Assert.Equal("すべての設定を初期値にしますか？", shown(0))
-            Assert.Equal({"0", "1", C_DatPath}, {GetSetting("POPn@vi", "PopMain", "BARCHAR", ""), GetSetting("POPn@vi", "PopMain", "NextDisp", ""),
-                                                 GetSetting("POPn@vi", "PopMain", "DPath", "")})
+            Assert.Equal({"0", "1", C_DatPath}, {GetSetting(REG_KEY, "PopMain", "BARCHAR", ""), GetSetting(REG_KEY, "PopMain", "NextDisp", ""),
+                                                 GetSetting(REG_KEY, "PopMain", "DPath", "")})
             opt.Txt_MdbTime.Text = "9"
             opt.Cmd_CAN.PerformClick()
             Assert.True(opt.IsDisposed)
-            Assert.Equal("5", GetSetting("POPn@vi", "PopMain", "MDBTIME", ""))
+            Assert.Equal("5", GetSetting(REG_KEY, "PopMain", "MDBTIME", ""))
         Finally
-            SaveSetting("POPn@vi", "PopMain", "MDBTIME", "3")
-            SaveSetting("POPn@vi", "PopMain", "DPath", C_DatPath)
-            SaveSetting("POPn@vi", "PopMain", "NextDisp", "1")
-            SaveSetting("POPn@vi", "PopMain", "BARCHAR", "0")
+            SaveSetting(REG_KEY, "PopMain", "MDBTIME", "3")
+            SaveSetting(REG_KEY, "PopMain", "DPath", C_DatPath)
+            SaveSetting(REG_KEY, "PopMain", "NextDisp", "1")
+            SaveSetting(REG_KEY, "PopMain", "BARCHAR", "0")
             Init_rtn()
         End Try
     End Sub

@@ -42,7 +42,7 @@ Public Class StartTests
         f.Cmd_Syoki.PerformClick()
         Assert.Equal(C_DatPath, Sw_DatPath)
         Assert.Equal(C_DatPath, f.Txt_DatPath.Text)
-        Assert.Equal(C_GazPath, GetSetting("POPn@vi", "PopMain", "GPath", ""))
+        Assert.Equal(C_GazPath, GetSetting(REG_KEY, "PopMain", "GPath", ""))
         f.Cmd_detail1.PerformClick()
         Assert.Equal(435, f.Height)
     End Sub
@@ -60,10 +60,10 @@ Public Class StartTests
             Assert.Equal({"o.mdb"}, f.ListView1.Items.Cast(Of ListViewItem)().Select(Function(x) x.Text).ToArray())
             f.Cmd_Next.PerformClick()
             Assert.Equal(other & C_PathSep & "o.mdb", DB_File_Name)
-            Assert.Equal(other & C_PathSep, GetSetting("POPn@vi", "PopMain", "DPath", ""))
+            Assert.Equal(other & C_PathSep, GetSetting(REG_KEY, "PopMain", "DPath", ""))
             f.Close()
         Finally
-            SaveSetting("POPn@vi", "PopMain", "DPath", C_DatPath)
+            SaveSetting(REG_KEY, "PopMain", "DPath", C_DatPath)
             StartScreen().Cmd_Syoki.PerformClick()
         End Try
     End Sub
@@ -71,11 +71,11 @@ Public Class StartTests
     <Fact>
     Public Sub A_stored_folder_wins_and_gets_its_separator()
         Try
-            SaveSetting("POPn@vi", "PopMain", "DPath", C_PopPath)
+            SaveSetting(REG_KEY, "PopMain", "DPath", C_PopPath)
             Init_rtn()
             Assert.Equal(C_PopPath & C_PathSep, Sw_DatPath)
         Finally
-            SaveSetting("POPn@vi", "PopMain", "DPath", C_DatPath)
+            SaveSetting(REG_KEY, "PopMain", "DPath", C_DatPath)
             Init_rtn()
         End Try
     End Sub
@@ -86,7 +86,7 @@ Public Class StartTests
             Dim f As Form1_Open = StartScreen()
             f.Chk_Jikai.Checked = False
             OpenWithNext(CopySample("jikai.mdb"))
-            Assert.Equal("0", GetSetting("POPn@vi", "PopMain", "NextDisp", ""))
+            Assert.Equal("0", GetSetting(REG_KEY, "PopMain", "NextDisp", ""))
             ' A new start with no paper sizes read yet: the editor it opens lists the printer's.
             Sw_update = 0
             Editor().Dispose()
@@ -100,7 +100,7 @@ Public Class StartTests
             Assert.Equal(Prn_Max, Editor().Cbo_Paper.Items.Count)
             again.Close()
         Finally
-            SaveSetting("POPn@vi", "PopMain", "NextDisp", "1")
+            SaveSetting(REG_KEY, "PopMain", "NextDisp", "1")
             StartScreen().Chk_Jikai.Checked = True
         End Try
     End Sub
@@ -119,7 +119,7 @@ Public Class StartTests
             Assert.False(f.Visible)
             Assert.Equal(0, f.ListView1.Items.Count)
         Finally
-            SaveSetting("POPn@vi", "PopMain", "Date1", Format(Now, "yyyyMMdd"))
+            SaveSetting(REG_KEY, "PopMain", "Date1", Format(Now, "yyyyMMdd"))
             Init_rtn()
         End Try
     End Sub
@@ -127,7 +127,7 @@ Public Class StartTests
     <Fact>
     Public Sub Version_window_shows_the_days_left()
         Try
-            SaveSetting("POPn@vi", "PopMain", "Date1", Format(Today.AddDays(-10), "yyyyMMdd"))
+            SaveSetting(REG_KEY, "PopMain", "Date1", Format(Today.AddDays(-10), "yyyyMMdd"))
             Init_rtn()
             Dim main As Form2_Main = OpenWithNext(CopySample("version.mdb"))
             main.Menu_Version.PerformClick()
@@ -135,7 +135,7 @@ Public Class StartTests
             Assert.Equal("=== 試用版 ===(あと、22日)", v.LabelUser.Text)
             v.Close()
         Finally
-            SaveSetting("POPn@vi", "PopMain", "Date1", Format(Now, "yyyyMMdd"))
+            SaveSetting(REG_KEY, "PopMain", "Date1", Format(Now, "yyyyMMdd"))
             Init_rtn()
         End Try
     End Sub
@@ -189,7 +189,7 @@ Public Class StartTests
 
     ' Starts a new start screen with the trial begun days ago, answering its message box.
     Private Function StartAfter(ByVal days As Integer, ByRef f As Form1_Open, ByVal answer As DialogResult) As List(Of String)
-        SaveSetting("POPn@vi", "PopMain", "Date1", Format(Today.AddDays(-days), "yyyyMMdd"))
+        SaveSetting(REG_KEY, "PopMain", "Date1", Format(Today.AddDays(-days), "yyyyMMdd"))
         Dim screen As New Form1_Open
         f = screen
         Return Answering(Sub() screen.Show(), answer)
