@@ -1090,11 +1090,11 @@ Module Module_Pop
                     fnt = New Font(strFont, i, fontsty)
                     sz = grph.MeasureString(strTxt, fnt, 30000, sf)
                     If sz.Width > sngWidth Then
-                        j = i - 2
+                        j = i - 4
                         Exit For
                     End If
                     If sz.Height > sngHeight Then
-                        j = i - 2
+                        j = i - 4
                         Exit For
                     End If
                 Next
@@ -1197,7 +1197,7 @@ Module Module_Pop
                     Form2_Main.Pic1.BackgroundImage = bmp
                 End If
                 ' The Graphics is rebound to the background image, so on this path the grph the
-                ' caller passed is not used.
+                ' caller passed is not used; the one made here is disposed at the end.
                 grph = Graphics.FromImage(Form2_Main.Pic1.BackgroundImage)
                 grph.Clear(Color.White)
             Else
@@ -1440,7 +1440,7 @@ Module Module_Pop
                         Case 7
                             ' The offset copy is drawn first so the face drawn second covers it.
                             grph.DrawString(strTxt, fnt, brs1, pLeft + 3, pTop + 3)
-                            grph.DrawString(strTxt, fnt, New SolidBrush(ColorTranslator.FromWin32(&H80000014)), pLeft, pTop)
+                            grph.DrawString(strTxt, fnt, New SolidBrush(SystemColors.ControlLightLight), pLeft, pTop)
                         Case 8
                             ' Rotation is about pLeft/pTop. ResetTransform afterwards keeps later
                             ' items unrotated.
@@ -1573,6 +1573,7 @@ Module Module_Pop
                         lngH = lab_height
                     End If
                     grph.DrawImage(img, lab_left, lab_top, lngW, lngH)
+                    img.Dispose()
                 End If
 
                 ' Item frames are drawn only on the Pic1 path and only when Sw_Waku is 1, so they
@@ -1596,6 +1597,7 @@ Module Module_Pop
             Sw_Init = 1
             bmpWork1.Dispose()
             bmpWork2.Dispose()
+            If Sw_Preview = 0 Then grph.Dispose()
         Catch ex As Exception
 
         End Try
@@ -1603,8 +1605,8 @@ Module Module_Pop
 
     ''' <summary>
     ''' Saves the open card by replacing its body rows and its header row. A path ending in
-    ''' \POPDB.MDB, in any case, is refused. Each delete and insert commits on its own, so a delete
-    ''' stays committed even if a later insert fails, and the Catch hides the error.
+    ''' \POPDB.MDB, in any case, is refused. The deletes and inserts commit together: if one fails,
+    ''' closing the connection rolls them all back and the error is shown.
     ''' </summary>
     Sub Write_rtn()
         Dim lngToday As Long
@@ -1625,9 +1627,7 @@ Module Module_Pop
                    & " WHERE ＰＯＰ番号 = " & NOW_POPNo
             sqlCmd = sqlDb(0).sqlExecute(0, strSQL)
             sqlCmd.ExecuteNonQuery()
-            sqlDb(0).CommitTransaction(0)
 
-            sqlDb(0).BeginTransaction(0)
             For i = 1 To Body_Max
                 strSQL = "INSERT INTO ボディファイル ("
                 strSQL &= "ＰＯＰ番号,"
@@ -1690,16 +1690,12 @@ Module Module_Pop
                 sqlCmd.Parameters.AddWithValue("@Pic", BodyTbl(i).Pic & "")
                 sqlCmd.ExecuteNonQuery()
             Next
-            sqlDb(0).CommitTransaction(0)
 
-            sqlDb(0).BeginTransaction(0)
             strSQL = "DELETE FROM ヘッダファイル " _
                    & " WHERE ＰＯＰ番号 = " & NOW_POPNo
             sqlCmd = sqlDb(0).sqlExecute(0, strSQL)
             sqlCmd.ExecuteNonQuery()
-            sqlDb(0).CommitTransaction(0)
 
-            sqlDb(0).BeginTransaction(0)
             ' NOW_POPIX is the HeadTbl index of the open card. The current Sw_Opt1 and Sw_Opt2 are
             ' stored into it before the insert.
             i = NOW_POPIX
@@ -1714,6 +1710,7 @@ Module Module_Pop
             strSQL &= "プリンタ,"
             strSQL &= "用紙サイズ,"
             strSQL &= "縦横,"
+            strSQL &= "ホッパー,"
             strSQL &= "倍率,"
             strSQL &= "列数,"
             strSQL &= "行数,"
@@ -1727,6 +1724,7 @@ Module Module_Pop
             strSQL &= "?,"
             strSQL &= HeadTbl(i).PaperSize & ","
             strSQL &= HeadTbl(i).PaperTate & ","
+            strSQL &= HeadTbl(i).Hopper & ","
             strSQL &= HeadTbl(i).Ritu & ","
             strSQL &= HeadTbl(i).Col & ","
             strSQL &= HeadTbl(i).Row & ","
@@ -1743,7 +1741,8 @@ Module Module_Pop
 
             sqlDb(0).close(0)
         Catch ex As Exception
-
+            sqlDb(0).close(0)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "保存")
         End Try
     End Sub
 

@@ -15,6 +15,10 @@ Public Class Report1_Zu
     'お使いの環境で必要な場合、Dispose をオーバーライドすることができます。
     'MyBase.Dispose を呼び出すコードは既存のままにしておいてください。
     Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            grph.Dispose()
+            bmp_prt.Dispose()
+        End If
         MyBase.Dispose(disposing)
     End Sub
     Private WithEvents PageHeader As DataDynamics.ActiveReports.PageHeader

@@ -35,7 +35,12 @@ Public Class PageTests
         Assert.Equal(New Size(1652, 2338), page.Size)
         Assert.True(Pixels(page, New Rectangle(100, 100, 1400, 450), Color.Red) > 100000)
         Assert.True(Inked(page, New Rectangle(0, 0, page.Width, 60)) > 2000)
+        ' Closing the window frees the report's drawing canvas too.
+        Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim report As Object = GetType(Form3_Print).GetField("rpt", flags).GetValue(print)
+        Dim canvas As Bitmap = CType(GetType(Report1_Zu).GetField("bmp_prt", flags).GetValue(report), Bitmap)
         print.Close()
+        Assert.Throws(Of ArgumentException)(Function() canvas.Width)
         Assert.Equal(0, Sw_Preview)
 
         main.Opt2_1.Checked = True
