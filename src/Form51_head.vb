@@ -91,15 +91,13 @@ Public Class Form51_head
 
                 sqlDb(0).open(0)
                 sqlDb(0).BeginTransaction(0)
-                ' Every stored header is deleted and committed before any insert, so the table is
-                ' rebuilt only from the grid rows.
+                ' Every stored header is deleted in the same transaction as the inserts, so the
+                ' table is rebuilt only from the grid rows, or stays as it was if one fails.
                 strSQL = "DELETE FROM ヘッダファイル"
                 sqlCmd = sqlDb(0).sqlExecute(0, strSQL)
                 sqlCmd.ExecuteNonQuery()
-                sqlDb(0).CommitTransaction(0)
 
                 '追加
-                sqlDb(0).BeginTransaction(0)
                 For i = 1 To DataGridView1.RowCount
                     ' Rows with an empty POP number are skipped, which drops the blank padding
                     ' rows, and so is any row numbered 999999.
@@ -162,9 +160,12 @@ Public Class Form51_head
             Me.Cursor = Cursors.Default
 
         Catch ex As Exception
-
+            ' Closing the connection rolls the rewrite back; the window stays open with the edits.
+            sqlDb(0).close(0)
+            Me.Cursor = Cursors.Default
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ＰＯＰ一覧データ")
+            Exit Sub
         End Try
-        ' This runs outside the Try, so the window closes even when saving fails.
         Me.Cursor = Cursors.Default
         Me.Close()
 

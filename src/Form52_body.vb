@@ -70,6 +70,8 @@ Public Class Form52_body
             Me.DataGridView1.Item(19, ix - 1).Value = CNull(BodyAllTbl(ix).futi, 0)
             Me.DataGridView1.Item(20, ix - 1).Value = CNull(BodyAllTbl(ix).zentai, 0)
             Me.DataGridView1.Item(21, ix - 1).Value = CNull(BodyAllTbl(ix).Pic, "")
+            ' The barcode type has no column; the row keeps it, so saving writes it back.
+            Me.DataGridView1.Rows(ix - 1).Tag = BodyAllTbl(ix).barcd
         Next ix
 
         Sw_Body_update = 0
@@ -90,13 +92,11 @@ Public Class Form52_body
                 sqlDb(0).open(0)
                 sqlDb(0).BeginTransaction(0)   'トランザクション開始
 
-                ' The table is emptied and then rebuilt from every grid row in grid order. Rows
-                ' cleared in the grid are dropped from the database.
+                ' The table is emptied and then rebuilt from every grid row in grid order, in one
+                ' transaction. Rows cleared in the grid are dropped from the database.
                 strSQL = "DELETE FROM ボディファイル"
                 sqlCmd = sqlDb(0).sqlExecute(0, strSQL)
                 sqlCmd.ExecuteNonQuery()
-                sqlDb(0).CommitTransaction(0)
-                sqlDb(0).BeginTransaction(0)   'トランザクション開始
 
                 Dim i As Integer
                 For i = 1 To Me.DataGridView1.RowCount
@@ -126,7 +126,8 @@ Public Class Form52_body
                         strSQL += "影縦,"
                         strSQL += "縁幅,"
                         strSQL += "全体,"
-                        strSQL += "画像ファイル"
+                        strSQL += "画像ファイル,"
+                        strSQL += "バーコード"
                         strSQL += ") VALUES ("
                         strSQL &= SqlNumber(Me.DataGridView1.Item(0, i - 1).Value) & ","     'ＰＯＰ番号Ｌｏｎｇ
                         strSQL &= SqlNumber(Me.DataGridView1.Item(1, i - 1).Value) & ","     '項目番号Ｉｎｔｅｇｅｒ 
@@ -151,7 +152,8 @@ Public Class Form52_body
                         strSQL &= SqlNumber(Me.DataGridView1.Item(18, i - 1).Value) & ","    '影縦Ｓｍａｌｌｉｎｔｅｇｅｒ
                         strSQL &= SqlNumber(Me.DataGridView1.Item(19, i - 1).Value) & ","    '縁幅Ｓｍａｌｌｉｎｔｅｇｅｒ  
                         strSQL &= SqlNumber(Me.DataGridView1.Item(20, i - 1).Value) & ","    '全体Ｓｍａｌｌｉｎｔｅｇｅｒ  
-                        strSQL &= "'" & Replace(CStr(CNull(Me.DataGridView1.Item(21, i - 1).Value, " ")), "'", "''") & "'"  '画像ファイルＴｅｘｔ（７５） 
+                        strSQL &= "'" & Replace(CStr(CNull(Me.DataGridView1.Item(21, i - 1).Value, " ")), "'", "''") & "',"  '画像ファイルＴｅｘｔ（７５） 
+                        strSQL &= SqlNumber(Me.DataGridView1.Rows(i - 1).Tag)
                         strSQL += ")"
 
                         sqlCmd = sqlDb(0).sqlExecute(0, strSQL)
@@ -179,10 +181,14 @@ Public Class Form52_body
             Me.Cursor = Cursors.Default
 
         Catch ex As Exception
+            ' Closing the connection rolls the rewrite back; the form stays open with the edits.
+            sqlDb(0).close(0)
+            Me.Cursor = Cursors.Default
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ＰＯＰ明細データ")
+            Exit Sub
         End Try
 
         Me.Cursor = Cursors.Default
-        ' The form closes even when the save throws, because the Catch above is empty.
         Me.Close()
 
     End Sub

@@ -81,6 +81,8 @@ Public Class Form6_Exp
         End If
 
         OpenFileDialog1.Multiselect = False
+        ' The export may go to a new file, so the name need not exist yet.
+        OpenFileDialog1.CheckFileExists = False
 
         Dim ret As System.Windows.Forms.DialogResult = OpenFileDialog1.ShowDialog()
         If ret = Windows.Forms.DialogResult.OK Then
@@ -132,6 +134,9 @@ Public Class Form6_Exp
     ''' Writes the sign list table to the chosen file, one line per record.
     ''' </summary>
     Private Sub Exp_Head_Rtn()
+        Dim objWrite As System.IO.StreamWriter = Nothing
+        ' A file that cannot be written or a row that cannot be read ends the export as failed.
+        On Error GoTo Exp_Head_Err
         sqlDb(0) = New MDBDB.MDBDB(0, DB_File_Name)
         sqlDb(0).open(0)
 
@@ -143,7 +148,7 @@ Public Class Form6_Exp
         Dim filePath As String = Txt_exp_file.Text
         ' False overwrites any existing file rather than appending; the text is written in
         ' Shift-JIS.
-        Dim objWrite As New System.IO.StreamWriter(filePath, False, System.Text.Encoding.GetEncoding("shift_jis"))
+        objWrite = New System.IO.StreamWriter(filePath, False, System.Text.Encoding.GetEncoding("shift_jis"))
 
         If Sw_Head = 1 Then
             ' Header labels must stay in the same order as the fields written in the loop.
@@ -151,11 +156,11 @@ Public Class Form6_Exp
             objWrite.WriteLine(BUF)
         End If
         For j = 0 To datSet1.Tables("ヘッダファイル").Rows.Count - 1
-            ' Text fields are wrapped in double quotes and numbers are not; a null becomes 0 or an
-            ' empty string, so no field is left blank.
+            ' Text fields are wrapped in double quotes, with their own quotes doubled, and numbers
+            ' are not; a null becomes 0 or an empty string, so no field is left blank.
             BUF = CNull(datSet1.Tables("ヘッダファイル").Rows(j).Item("ＰＯＰ番号"), 0)
-            BUF = BUF & ",""" & CNull(datSet1.Tables("ヘッダファイル").Rows(j).Item("ＰＯＰ名"), "") & """"
-            BUF = BUF & ",""" & CNull(datSet1.Tables("ヘッダファイル").Rows(j).Item("プリンタ"), "") & """"
+            BUF = BUF & ",""" & Replace(CNull(datSet1.Tables("ヘッダファイル").Rows(j).Item("ＰＯＰ名"), ""), """", """""") & """"
+            BUF = BUF & ",""" & Replace(CNull(datSet1.Tables("ヘッダファイル").Rows(j).Item("プリンタ"), ""), """", """""") & """"
             BUF = BUF & "," & CNull(datSet1.Tables("ヘッダファイル").Rows(j).Item("用紙サイズ"), 0)
             BUF = BUF & "," & CNull(datSet1.Tables("ヘッダファイル").Rows(j).Item("縦横"), 0)
             BUF = BUF & "," & CNull(datSet1.Tables("ヘッダファイル").Rows(j).Item("ホッパー"), 0)
@@ -175,13 +180,20 @@ Public Class Form6_Exp
         datSet1 = Nothing
 
         sqlDb(0).close(0)
+        Exit Sub
 
+Exp_Head_Err:
+        Sw_RC = 1
+        If objWrite IsNot Nothing Then objWrite.Close()
+        sqlDb(0).close(0)
     End Sub
 
     ''' <summary>
     ''' Writes the sign item table to the chosen file, one line per item.
     ''' </summary>
     Private Sub Exp_Body_Rtn()
+        Dim objWrite As System.IO.StreamWriter = Nothing
+        On Error GoTo Exp_Body_Err
         sqlDb(0) = New MDBDB.MDBDB(0, DB_File_Name)
         sqlDb(0).open(0)
 
@@ -191,7 +203,7 @@ Public Class Form6_Exp
         datSet1 = sqlDb(0).datasetFetch(0, strSQL, datSet1, "ボディファイル")
 
         Dim filePath As String = Txt_exp_file.Text
-        Dim objWrite As New System.IO.StreamWriter(filePath, False, System.Text.Encoding.GetEncoding("shift_jis"))
+        objWrite = New System.IO.StreamWriter(filePath, False, System.Text.Encoding.GetEncoding("shift_jis"))
 
         If Sw_Head = 1 Then
             BUF = """ＰＯＰ番号"",""項目番号"",""テキスト"",""属性"",""色"",""色１"",""フォント"",""太字"",""斜体"",""打消"",""下線"",""枠左"",""枠上"",""枠幅"",""枠高"",""位置"",""角度"",""影横"",""影縦"",""縁幅"",""画像ファイル名"""
@@ -200,11 +212,11 @@ Public Class Form6_Exp
         For j = 0 To datSet1.Tables("ボディファイル").Rows.Count - 1
             BUF = CNull(datSet1.Tables("ボディファイル").Rows(j).Item("ＰＯＰ番号"), 0)
             BUF = BUF & "," & CNull(datSet1.Tables("ボディファイル").Rows(j).Item("項目番号"), 0)
-            BUF = BUF & ",""" & CNull(datSet1.Tables("ボディファイル").Rows(j).Item("テキスト"), "") & """"
+            BUF = BUF & ",""" & Replace(CNull(datSet1.Tables("ボディファイル").Rows(j).Item("テキスト"), ""), """", """""") & """"
             BUF = BUF & "," & CNull(datSet1.Tables("ボディファイル").Rows(j).Item("属性"), 0)
             BUF = BUF & "," & CNull(datSet1.Tables("ボディファイル").Rows(j).Item("色"), 0)
             BUF = BUF & "," & CNull(datSet1.Tables("ボディファイル").Rows(j).Item("色１"), 0)
-            BUF = BUF & ",""" & CNull(datSet1.Tables("ボディファイル").Rows(j).Item("フォント"), "") & """"
+            BUF = BUF & ",""" & Replace(CNull(datSet1.Tables("ボディファイル").Rows(j).Item("フォント"), ""), """", """""") & """"
             BUF = BUF & "," & CNull(datSet1.Tables("ボディファイル").Rows(j).Item("太字"), 0)
             BUF = BUF & "," & CNull(datSet1.Tables("ボディファイル").Rows(j).Item("斜体"), 0)
             BUF = BUF & "," & CNull(datSet1.Tables("ボディファイル").Rows(j).Item("打消"), 0)
@@ -218,7 +230,7 @@ Public Class Form6_Exp
             BUF = BUF & "," & CNull(datSet1.Tables("ボディファイル").Rows(j).Item("影横"), 0)
             BUF = BUF & "," & CNull(datSet1.Tables("ボディファイル").Rows(j).Item("影縦"), 0)
             BUF = BUF & "," & CNull(datSet1.Tables("ボディファイル").Rows(j).Item("縁幅"), 0)
-            BUF = BUF & ",""" & CNull(datSet1.Tables("ボディファイル").Rows(j).Item("画像ファイル"), "") & """"
+            BUF = BUF & ",""" & Replace(CNull(datSet1.Tables("ボディファイル").Rows(j).Item("画像ファイル"), ""), """", """""") & """"
 
             objWrite.WriteLine(BUF)
         Next
@@ -228,7 +240,12 @@ Public Class Form6_Exp
         datSet1 = Nothing
 
         sqlDb(0).close(0)
+        Exit Sub
 
+Exp_Body_Err:
+        Sw_RC = 1
+        If objWrite IsNot Nothing Then objWrite.Close()
+        sqlDb(0).close(0)
     End Sub
 
 End Class

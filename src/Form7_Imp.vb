@@ -74,8 +74,8 @@ Public Class Form7_Imp
     'カレントチェック
     ww_kastr = Dir(Txt_imp_file.Text)
     ' Dir returns "" when nothing matches. Because it accepts wildcards, a pattern such as *.csv
-    ' passes this check whenever any file matches it.
-    If ww_kastr = "" Then
+    ' matches a file there, so the name must also be one file that exists.
+    If ww_kastr = "" OrElse Not System.IO.File.Exists(Txt_imp_file.Text) Then
       MsgBox("テキストファイルが存在しません。", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "インポート")
       Exit Sub
     End If
@@ -103,8 +103,11 @@ Public Class Form7_Imp
     Me.Cursor = Cursors.WaitCursor
 
     List1.Items.Clear()
-    ' Sw_RC is reset for this run. Only the blank first-field stop sets it.
+    ' Sw_RC is reset for this run. The blank first-field stop, a rejected line and a failed read
+    ' or write set it.
     Sw_RC = 0
+    ' The list repaints during the import, so the button stays off until it ends.
+    Cmd_imp_Text.Enabled = False
 
 
     Select Case Cbo_imp.SelectedIndex
@@ -124,6 +127,7 @@ Public Class Form7_Imp
 
     End Select
 
+    Cmd_imp_Text.Enabled = True
     Me.Cursor = Cursors.Default
     ' This is set after every run, including runs with errors, so Cmd_OK_Click always asks for a
     ' restart once an import has been attempted.
@@ -194,6 +198,8 @@ Public Class Form7_Imp
 
     'コネクション設定
     sqlDb(0) = New MDBDB.MDBDB(0, DB_File_Name)
+    ' A line that cannot be read or written ends the import as failed.
+    On Error GoTo Csv_Head_Err
     '接続
     sqlDb(0).open(0)
 
@@ -263,8 +269,9 @@ Public Class Form7_Imp
       End If
 
       ' Only a line that passed the checks and has a number from 1 to 99999999 is written. Val
-      ' takes the leading digits, so "12a" is stored as 12. Rejected lines leave Sw_RC at 0, so
-      ' the closing message still reports success.
+      ' takes the leading digits, so "12a" is stored as 12. A rejected line sets Sw_RC, so the
+      ' closing message reports an error.
+      If W_RC = 1 Then Sw_RC = 1
       If W_RC = 0 And Val(ON_text(1)) >= 1 And Val(ON_text(1)) < 100000000 Then
         strSQL = "SELECT * FROM ヘッダファイル WHERE ＰＯＰ番号 = " & Val(ON_text(1))
         datSet1 = New DataSet("ヘッダファイル")
@@ -339,6 +346,10 @@ Public Class Form7_Imp
 
     Exit Sub
 
+Csv_Head_Err:
+    Sw_RC = 1
+    sr.Close()
+    sqlDb(0).close(0)
   End Sub
   ''' <summary>
   ''' Imports detail records, keyed by POP number and item number, updating existing rows or
@@ -359,6 +370,7 @@ Public Class Form7_Imp
 
     'コネクション設定
     sqlDb(0) = New MDBDB.MDBDB(0, DB_File_Name)
+    On Error GoTo Csv_Body_Err
     '接続
     sqlDb(0).open(0)
 
@@ -416,6 +428,7 @@ Public Class Form7_Imp
         End If
       End If
 
+      If W_RC = 1 Then Sw_RC = 1
       If W_RC = 0 And Val(ON_text(1)) >= 1 And Val(ON_text(1)) < 100000000 Then
 
         ' A detail row is identified by POP number plus item number. The second field is the item
@@ -512,6 +525,10 @@ Public Class Form7_Imp
 
     Exit Sub
 
+Csv_Body_Err:
+    Sw_RC = 1
+    sr.Close()
+    sqlDb(0).close(0)
   End Sub
 
   ''' <summary>

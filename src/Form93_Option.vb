@@ -27,10 +27,12 @@ Public Class Form93_Option
             ' "9" only marks a missing key. The first run seeds the registry with the default.
             If C_Font = "9" Then
                 SaveSetting("POPn@vi", "PopMain", "FONT", "ＭＳ ゴシック")
+                C_Font = "ＭＳ ゴシック"
             End If
             C_Barchar = GetSetting("POPn@vi", "PopMain", "BARCHAR", "9")
             If C_Barchar = "9" Then
                 SaveSetting("POPn@vi", "PopMain", "BARCHAR", "0")
+                C_Barchar = 0
             End If
             ' 0 leaves the box unchecked and barcode text shown. Any other stored value checks it
             ' (text hidden).
@@ -105,7 +107,7 @@ Public Class Form93_Option
     Private Sub Cmd_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_OK.Click
         Try
             ' The text is compared as a number. Non-numeric or empty input raises a conversion
-            ' error, which the Catch swallows, so nothing is saved and the form stays open.
+            ' error, which the Catch reports, so nothing is saved and the form stays open.
             ' Numbers outside 1–10 fall back to 3.
             If Txt_MdbTime.Text > 0 And Txt_MdbTime.Text <= 10 Then
                 ww_MdbTime = Txt_MdbTime.Text
@@ -140,6 +142,7 @@ Public Class Form93_Option
             ' earlier keys saved.
             Me.Close()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "オプション")
         End Try
 
     End Sub
@@ -265,7 +268,7 @@ Public Class Form93_Option
 
     Private Sub Cmd_Syoki_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Syoki.Click
         Try
-            RC = MsgBox("すべての設定を初期値にしますか？", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "オプション")
+            RC = MsgBox("すべての設定を初期値にしますか？", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "オプション")
             ' 6 is the Yes result of MsgBox.
             If RC = 6 Then
                 ' The defaults are written to the registry immediately, so Cancel does not undo

@@ -18,6 +18,17 @@ Public Class DataTests
         Assert.Equal(2, t.Rows.Count)
         Assert.Equal("一覧で変更", t.Rows(0)(1))
         Assert.Equal(7L, t.Rows(1)(0))
+
+        ' Text in a number column: the error is shown, the table stays as it was and the grid
+        ' stays open with the edit.
+        grid = New Form51_head
+        grid.Show()
+        Raise(grid.DataGridView1, "OnEnter", EventArgs.Empty)
+        grid.DataGridView1(3, 0).Value = "A4"
+        Assert.Single(Answering(Sub() grid.Cmd_OK.PerformClick(), DialogResult.OK))
+        Assert.False(grid.IsDisposed)
+        Assert.Equal(2, Query(DB_File_Name, "SELECT * FROM ヘッダファイル").Rows.Count)
+        grid.Close()
     End Sub
 
     <Fact>
@@ -29,12 +40,25 @@ Public Class DataTests
         Assert.Equal("本日限り", grid.DataGridView1.Item(2, 1).Value)
         Raise(grid.DataGridView1, "OnEnter", EventArgs.Empty)
         grid.DataGridView1.Item(2, 1).Value = "明細で変更"
-        grid.DataGridView1.Item(0, 3).Value = Nothing
+        grid.DataGridView1.Item(0, 2).Value = Nothing
         grid.Cmd_OK.PerformClick()
         Dim t As DataTable = Query(DB_File_Name, "SELECT テキスト FROM ボディファイル ORDER BY 項目番号")
         Assert.Equal(3, t.Rows.Count)
         Assert.Equal("明細で変更", t.Rows(1)(0))
         Assert.Equal("明細で変更", BodyTbl(2).Txt)
+        ' The barcode item, which the grid has no column for, keeps its barcode type.
+        Assert.Equal(2L, Query(DB_File_Name, "SELECT バーコード FROM ボディファイル WHERE 項目番号 = 4").Rows(0)(0))
+
+        ' Text in a number column: the error is shown, the table stays as it was and the grid
+        ' stays open with the edit.
+        grid = New Form52_body
+        grid.Show()
+        Raise(grid.DataGridView1, "OnEnter", EventArgs.Empty)
+        grid.DataGridView1.Item(3, 0).Value = "太"
+        Assert.Single(Answering(Sub() grid.Cmd_OK.PerformClick(), DialogResult.OK))
+        Assert.False(grid.IsDisposed)
+        Assert.Equal(3, Query(DB_File_Name, "SELECT * FROM ボディファイル").Rows.Count)
+        grid.Close()
     End Sub
 
     <Fact>
@@ -49,6 +73,9 @@ Public Class DataTests
         Assert.Equal({"正常終了しました｡"}, Answering(Sub() exp.Cmd_exp_Text.PerformClick(), DialogResult.OK).ToArray())
         exp.Cbo_exp.SelectedIndex = 1
         Answering(Sub() exp.Cmd_exp_Text.PerformClick(), DialogResult.OK)
+        ' A file that cannot be made ends the export with its failure message.
+        exp.Txt_exp_file.Text = C_PopPath & C_PathSep & "nofolder" & C_PathSep & "POPBODY.CSV"
+        Assert.Equal({"エクスポートに失敗しました！"}, Answering(Sub() exp.Cmd_exp_Text.PerformClick(), DialogResult.OK).ToArray())
         exp.Close()
         Dim head As String() = IO.File.ReadAllLines(Sw_DatPath & "POPHEAD.CSV", sjis)
         Assert.Equal(2, head.Length)
