@@ -44,6 +44,7 @@ Public Class Form1_Open
             'APP多重チェックして多重起動ならダイアログ表示後終了
             MsgBox("このソフトを複数起動することはできません。", vbExclamation + vbSystemModal + vbMsgBoxSetForeground, vbNullString)
             Me.Close()
+            Exit Sub
         End If
         Me.Width = 580
         Me.Height = 435
@@ -178,9 +179,14 @@ TopFolder_END:
         Else
             Top_Folder = Top_Folder + C_PathSep
         End If
-        ' AllDirectories also lists files in subfolders. A missing folder throws here, and Load's
-        ' Try then ends the refresh.
-        FILe_info = System.IO.Directory.GetFiles(Top_Folder, "*", System.IO.SearchOption.AllDirectories)
+        ' AllDirectories also lists files in subfolders. A missing folder is reported and listed
+        ' as empty, so the rest of the start still runs.
+        Try
+            FILe_info = System.IO.Directory.GetFiles(Top_Folder, "*", System.IO.SearchOption.AllDirectories)
+        Catch ex As Exception
+            MsgBox(ex.Message, vbExclamation + vbApplicationModal, "オープン")
+            FILe_info = New String() {}
+        End Try
         Mdb_max = 0
 
         For i = 0 To FILe_info.Length - 1
@@ -213,6 +219,8 @@ DBMDB_Disp_Rtn_loop:
             .EndUpdate()
         End With
 
+        ' A name chosen from an earlier listing no longer counts.
+        DB_File_Name_Nm = ""
         If Mdb_max > 0 Then
             ' Selecting row 0 raises SelectedIndexChanged, which sets DB_File_Name_Nm. Next then
             ' works without a click.
@@ -234,6 +242,7 @@ DBMDB_Disp_Rtn_loop:
         End If
         If Opt_File1.Checked Then
             New_Click()
+            If RC <> -1 Then Exit Sub
         Else
             For Each item As ListViewItem In ListView1.SelectedItems
                 Key_S = item.SubItems(0).Text
@@ -246,6 +255,7 @@ DBMDB_Disp_Rtn_loop:
                 MsgBox("ファイルの一覧表を選択してください。", vbExclamation + vbApplicationModal, "オープン")
                 Exit Sub
             End If
+            DB_File_Name = Sw_DatPath & DB_File_Name_Nm
         End If
         TopMost = False
         Sw_Cansel = 1         '戻り不可
@@ -254,9 +264,9 @@ DBMDB_Disp_Rtn_loop:
         Reg_Set_Rtn()
         Path_Set_Rtn()
 
-        sqlDb(0) = New MDBDB.MDBDB(0, Sw_DatPath & DB_File_Name_Nm)
+        ' DB_File_Name is the whole path of the file chosen in the list or made by New_Click.
+        sqlDb(0) = New MDBDB.MDBDB(0, DB_File_Name)
         sqlDb(0).open(0) 'PopDB.mdb
-        DB_File_Name = Sw_DatPath & DB_File_Name_Nm
         NOW_FileName = DB_File_Name
 
         Call Read_Head_Rtn()
@@ -276,9 +286,10 @@ DBMDB_Disp_Rtn_loop:
             intCursor = 1
             ww_BodyIX = 1
             Sw_Preview = 0
-            ' A first card numbered 0 leaves here, before the selection frame is drawn and before
-            ' ToMainForm.
+            ' A first card numbered 0 goes to the editor without the selection frame.
             If NOW_POPNo = 0 Then
+                Call ToMainForm()
+                Cursor = Cursors.Default
                 Exit Sub
             End If
             Form2_Main.Disp_Property_Rtn()
@@ -438,9 +449,9 @@ DBMDB_Disp_Rtn_loop:
             For Each item As ListViewItem In ListView1.SelectedItems
                 Key_S = item.SubItems(0).Text
                 If Microsoft.VisualBasic.Len(Key_S) >= 1 Then
-                    ' These names are what Cmd_Next_Click opens.
+                    ' This name is what Cmd_Next_Click opens; the editor's open file stays as it is
+                    ' until then.
                     DB_File_Name_Nm = CNull(Key_S, "")
-                    DB_File_Name = Sw_DatPath & CNull(Key_S, "")
                     StPIC_Path = Sw_PicPath
                     If Microsoft.VisualBasic.Right(StPIC_Path, 1) <> C_PathSep Then
                         StPIC_Path = StPIC_Path & C_PathSep
@@ -522,6 +533,7 @@ DBMDB_Disp_Rtn_loop:
 
             If Dir(Pic_path, vbNormal) = "" Then
                 MsgBox("ファイルが壊れているか、誤っています。PopDB.mdb", vbExclamation + vbApplicationModal, "オープン")
+                RC = 0
                 Exit Sub
             End If
             ' Overwrite is True, so choosing an existing file in the dialog replaces it with the
@@ -546,7 +558,7 @@ DBMDB_Disp_Rtn_loop:
                 i = i - 1
             End While
             DB_File_Name_Nm = Trim(Sw_Save)
-            ' RC = -1 means a file was created, and 0 means the dialog was cancelled.
+            ' RC = -1 means a file was created, and 0 means none was (dialog cancelled or no template).
             RC = -1
         Else
             RC = 0

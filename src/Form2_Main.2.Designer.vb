@@ -947,7 +947,7 @@ Partial Class Form2_Main
         '
         Me.Vsc_kakudo.LargeChange = 30
         Me.Vsc_kakudo.Location = New System.Drawing.Point(243, 200)
-        Me.Vsc_kakudo.Maximum = 180
+        Me.Vsc_kakudo.Maximum = 209
         Me.Vsc_kakudo.Minimum = -180
         Me.Vsc_kakudo.Name = "Vsc_kakudo"
         Me.Vsc_kakudo.Size = New System.Drawing.Size(20, 38)

@@ -121,7 +121,7 @@ Partial Public Class Form2_Main
             Call Disp_Moji_Rtn()                               '文字の表示
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, " エラー")
         End Try
 
     End Sub
@@ -161,6 +161,10 @@ Partial Public Class Form2_Main
         BodyTbl(i).Sya = 0
         BodyTbl(i).Uchi = 0
         BodyTbl(i).Zokusei = 0
+        ' A slot left past Body_Max by a delete still holds that row, so these are set too.
+        BodyTbl(i).pos = 0
+        BodyTbl(i).kageX = 0
+        BodyTbl(i).kageY = 0
         BodyTbl(i).zentai = 1
         BodyTbl(i).futi = 0
         BodyTbl(i).barcd = 0                               '20131203   追加   2014/03/28
@@ -219,8 +223,8 @@ Partial Public Class Form2_Main
         NOW_POPNo = maxox  'POPNo
         NOW_POPIX = Head_Max  'POPのIX
 
-        ' Cuts the item table down to slot 1, dropping the previous layout's items from memory;
-        ' nothing is written here.
+        ' Cuts the item table down to slot 1, dropping the previous layout's items from memory,
+        ' and sets every field of that slot anew; nothing is written here.
         ReDim Preserve BodyTbl(1)
         BodyTbl(1).POPNo = maxox
         BodyTbl(1).Font = C_Font
@@ -240,6 +244,12 @@ Partial Public Class Form2_Main
         BodyTbl(1).Sya = 0
         BodyTbl(1).Uchi = 0
         BodyTbl(1).Zokusei = 0
+        BodyTbl(1).pos = 0
+        BodyTbl(1).kageX = 0
+        BodyTbl(1).kageY = 0
+        BodyTbl(1).futi = 0
+        BodyTbl(1).zentai = 0
+        BodyTbl(1).barcd = 0
 
         Body_Max = 1
         Sw_update = 1
@@ -507,7 +517,7 @@ Partial Public Class Form2_Main
                 End If
             Next
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, " エラー")
         End Try
 
     End Sub

@@ -143,19 +143,18 @@ Partial Public Class Form2_Main
             End While
             DB_File_Name_Nm = ww_Ntdir
 
-            ' Only the file name is kept, and the database is addressed as Sw_DatPath plus that
-            ' name rather than the folder picked in the dialog.
-            sqlDb(0) = New MDBDB.MDBDB(0, Sw_DatPath & DB_File_Name_Nm)
+            ' The database is addressed by the whole path picked in the dialog.
+            sqlDb(0) = New MDBDB.MDBDB(0, selectedPath)
             sqlDb(0).open(0)
-            DB_File_Name = Sw_DatPath & DB_File_Name_Nm
+            DB_File_Name = selectedPath
             NOW_FileName = DB_File_Name
             ' sqlDb(0), DB_File_Name and NOW_FileName all point at the new file before Write_Rtn
             ' runs.
             Call Write_Rtn()
             Sw_update = 0
-            sqlDb(0) = New MDBDB.MDBDB(0, Sw_DatPath & DB_File_Name_Nm)
+            sqlDb(0) = New MDBDB.MDBDB(0, selectedPath)
             sqlDb(0).open(0)
-            DB_File_Name = Sw_DatPath & DB_File_Name_Nm
+            DB_File_Name = selectedPath
             NOW_FileName = DB_File_Name
             Call Read_Head_Rtn()
             ' When the file has no header rows, the current POP number, paper options and body
@@ -282,17 +281,17 @@ Partial Public Class Form2_Main
             End While
             DB_File_Name_Nm = Trim(wwFileName)
 
-            sqlDb(0) = New MDBDB.MDBDB(0, Sw_DatPath & DB_File_Name_Nm)
+            sqlDb(0) = New MDBDB.MDBDB(0, wwDir)
             sqlDb(0).open(0)
-            DB_File_Name = Sw_DatPath & DB_File_Name_Nm
+            DB_File_Name = wwDir
 
             NOW_FileName = DB_File_Name
             Call Write_Rtn()
             Sw_update = 0
 
-            sqlDb(0) = New MDBDB.MDBDB(0, Sw_DatPath & DB_File_Name_Nm)
+            sqlDb(0) = New MDBDB.MDBDB(0, wwDir)
             sqlDb(0).open(0)
-            DB_File_Name = Sw_DatPath & DB_File_Name_Nm
+            DB_File_Name = wwDir
             NOW_FileName = DB_File_Name
             Call Read_Head_Rtn()
             If Head_Max > 0 Then
@@ -319,8 +318,7 @@ Partial Public Class Form2_Main
         Dim wwResult As System.Windows.Forms.DialogResult
         Dim wwx As Integer
         Dim wwSelectedPath As String
-        ' Any exception in opening or displaying is caught and dropped with no message, and then
-        ' the cursor reset further down is skipped.
+        ' Any exception in opening or displaying is reported, and the cursor is reset.
         Try
             OpenFileDialog1.Filter = "データベース(.mdb)" + "|*.mdb"
             OpenFileDialog1.FilterIndex = 1                          '最初に表示するファイルの最初に表示するファイル
@@ -359,14 +357,14 @@ Partial Public Class Form2_Main
                 End While
                 DB_File_Name_Nm = Trim(Dir1)
 
-                sqlDb(0) = New MDBDB.MDBDB(0, Sw_DatPath & DB_File_Name_Nm)
+                sqlDb(0) = New MDBDB.MDBDB(0, wwSelectedPath)
                 sqlDb(0).open(0)
-                DB_File_Name = Sw_DatPath & DB_File_Name_Nm
+                DB_File_Name = wwSelectedPath
                 NOW_FileName = DB_File_Name
 
-                sqlDb(0) = New MDBDB.MDBDB(0, Sw_DatPath & DB_File_Name_Nm)
+                sqlDb(0) = New MDBDB.MDBDB(0, wwSelectedPath)
                 sqlDb(0).open(0)
-                DB_File_Name = Sw_DatPath & DB_File_Name_Nm
+                DB_File_Name = wwSelectedPath
                 NOW_FileName = DB_File_Name
                 Call Read_Head_Rtn()
                 ' For a file with no header rows nothing is selected and no properties are shown,
@@ -403,7 +401,8 @@ Partial Public Class Form2_Main
             End If
 
         Catch ex As Exception
-
+            Me.Cursor = Cursors.Default
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "オープン")
         End Try
 
 

@@ -72,11 +72,13 @@ Partial Public Class Form2_Main
 
                 Case 1
                     If flgDown Then
-                        ' A step that would put Left or Top below zero, or make one of the tested
-                        ' sizes negative, is dropped whole. Exit Sub also skips the anchor update,
-                        ' so the next move is measured from the same point.
+                        ' A step that would put Left or Top below zero, make one of the tested
+                        ' sizes negative, or bring the dragged top edge within 10 of the bottom, is
+                        ' dropped whole. Exit Sub also skips the anchor update, so the next move is
+                        ' measured from the same point.
                         If Shape1.Left + (X - sngX) < 0 Or Shape1.Top + (Y - sngY) < 0 Or Shape1.Width - (X - sngX) < 0 _
-                        Or Shape1.Height + (Y - sngY) < 0 Or Shape1.Width + (X - sngX) < 0 Then Exit Sub
+                        Or Shape1.Height + (Y - sngY) < 0 Or Shape1.Width + (X - sngX) < 0 _
+                        Or ((intDirection And 4) > 0 And Shape1.Height - (Y - sngY) < 10) Then Exit Sub
                         If (intDirection And 1) > 0 Then
                             Shape1.Left = Shape1.Left + (X - sngX)
                             Shape1.Width = Shape1.Width - (X - sngX)

@@ -87,7 +87,7 @@ Partial Public Class Form2_Main
             Next
 
             '-----　作成済みならば、用紙サイズコンボボックスのセット　-----
-            If Prn_Max >= HeadTbl(NOW_POPIX).PaperSize Then
+            If Prn_Max > HeadTbl(NOW_POPIX).PaperSize Then
                 ' The stored PaperSize is used directly as the list index. The list starts at 0
                 ' and PrnTbl starts at 1, so PaperSize 0 selects the entry built from PrnTbl(1).
                 Cbo_Paper.SelectedIndex = HeadTbl(NOW_POPIX).PaperSize
@@ -195,6 +195,7 @@ Partial Public Class Form2_Main
             End If
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, " エラー")
         End Try
         ' The Exit Sub paths above return before this line, so they leave the cursor as it is.
         Me.Cursor = Cursors.Default

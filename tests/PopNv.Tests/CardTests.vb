@@ -31,6 +31,8 @@ Public Class CardTests
         Assert.Equal(2, NOW_POPNo)
         Assert.Equal("新規", main.ListView_List.Items(1).SubItems(1).Text)
         Assert.Equal(1, Body_Max)
+        ' Its first item keeps nothing of the first item shown before (stretched, outlined, centred).
+        Assert.Equal({0L, 0L, 0L}, {BodyTbl(1).zentai, BodyTbl(1).futi, BodyTbl(1).pos})
         Assert.True(main.Opt2_1.Checked)
         Assert.Equal(New Size(C_LA_X, C_LA_Y), main.Pic1.Size)
 

@@ -7,16 +7,26 @@ Public Class FileTests
         Dim f As Form1_Open = StartScreen()
         Dim path As String = Sw_DatPath & "made.mdb"
         If IO.File.Exists(path) Then IO.File.Delete(path)
+        Dim other As String = C_PopPath & C_PathSep & "made3.mdb"
         f.Opt_File1.Checked = True
         Try
             Answering(Sub() f.Cmd_Next.PerformClick(), path)
+            Assert.Equal(path, DB_File_Name)
+            Assert.Equal("made.mdb", DB_File_Name_Nm)
+            Assert.Equal(0, Query(path, "SELECT * FROM ヘッダファイル").Rows.Count)
+            Assert.Equal(0, Query(path, "SELECT * FROM ボディファイル").Rows.Count)
+
+            ' Made outside the data folder: that file is the one opened.
+            Answering(Sub() f.Cmd_Next.PerformClick(), other)
+            Assert.Equal(other, DB_File_Name)
+
+            ' Cancelled: nothing is opened.
+            Editor().Hide()
+            Answering(Sub() f.Cmd_Next.PerformClick(), DialogResult.Cancel)
+            Assert.False(Editor().Visible)
         Finally
             f.Opt_File2.Checked = True
         End Try
-        Assert.Equal(path, DB_File_Name)
-        Assert.Equal("made.mdb", DB_File_Name_Nm)
-        Assert.Equal(0, Query(path, "SELECT * FROM ヘッダファイル").Rows.Count)
-        Assert.Equal(0, Query(path, "SELECT * FROM ボディファイル").Rows.Count)
     End Sub
 
     <Fact>
@@ -28,6 +38,11 @@ Public Class FileTests
         Assert.Equal(path, DB_File_Name)
         Assert.Equal("見本", Query(path, "SELECT POP名 FROM ヘッダファイル").Rows(0)(0))
         Assert.Equal(4, Query(path, "SELECT * FROM ボディファイル").Rows.Count)
+
+        Dim other As String = C_PopPath & C_PathSep & "made4.mdb"
+        Answering(Sub() main.Menu_New.PerformClick(), other)
+        Assert.Equal(other, DB_File_Name)
+        Assert.Equal(4, Query(other, "SELECT * FROM ボディファイル").Rows.Count)
     End Sub
 
     <Fact>
@@ -41,11 +56,27 @@ Public Class FileTests
         Assert.Equal(Sw_DatPath & "second.mdb", DB_File_Name)
         Assert.Equal("二番", main.ListView_List.Items(0).SubItems(1).Text)
         Assert.Equal("特売", main.Txt_Moji.Text)
+
+        ' A file outside the data folder is opened where it is.
+        Dim other As String = C_PopPath & C_PathSep & "third.mdb"
+        IO.File.Copy(IO.Path.Combine(AppDir, "POP見本.mdb"), other, True)
+        Execute(other, "UPDATE ヘッダファイル SET POP名 = '三番' WHERE POP番号 = 1")
+        Answering(Sub() main.Menu_Open.PerformClick(), other)
+        Assert.Equal(other, DB_File_Name)
+        Assert.Equal("三番", main.ListView_List.Items(0).SubItems(1).Text)
+
+        ' A file that is no data file is reported, and the cursor comes back.
+        Dim broken As String = C_PopPath & C_PathSep & "broken.mdb"
+        IO.File.WriteAllText(broken, "no data file")
+        Assert.Single(Answering(Sub() main.Menu_Open.PerformClick(), broken, DialogResult.OK))
+        Assert.Equal(Cursors.Default, main.Cursor)
     End Sub
 
     <Fact>
     Public Sub Save_writes_the_items_and_the_header()
-        Dim main As Form2_Main = OpenWithNext(CopySample("save.mdb"))
+        CopySample("save.mdb")
+        Execute(Sw_DatPath & "save.mdb", "UPDATE ヘッダファイル SET ホッパー = 2")
+        Dim main As Form2_Main = OpenWithNext("save.mdb")
         main.Txt_Moji.Text = "保存テスト"
         Assert.Equal(1, Sw_update)
         main.Menu_Hozon.PerformClick()
@@ -54,6 +85,7 @@ Public Class FileTests
         Assert.Equal(4, t.Rows.Count)
         Assert.Equal("保存テスト", t.Rows(0)(0))
         Assert.Equal(CLng(Format(Now, "yyyyMMdd")), Query(DB_File_Name, "SELECT 更新日 FROM ヘッダファイル").Rows(0)(0))
+        Assert.Equal(2L, Query(DB_File_Name, "SELECT ホッパー FROM ヘッダファイル").Rows(0)(0))
     End Sub
 
     <Fact>

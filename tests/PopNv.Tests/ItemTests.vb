@@ -54,6 +54,13 @@ Public Class ItemTests
         Assert.Equal("¥198", BodyTbl(2).Txt)
         main.Menu_E_Del.PerformClick()
         Assert.Equal(4, Body_Max)
+
+        ' An item added where the last one was deleted does not take its alignment (¥198, centred).
+        main.Menu_Mae.PerformClick()
+        main.btnItemDel.PerformClick()
+        main.btnItemNew.PerformClick()
+        Assert.Equal(4, Body_Max)
+        Assert.Equal(0, BodyTbl(4).pos)
     End Sub
 
     <Fact>

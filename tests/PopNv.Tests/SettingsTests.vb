@@ -70,12 +70,16 @@ Public Class SettingsTests
         Try
             ' The start screen comes back listing the files made since it was shown (help.mdb), in
             ' its one column.
+            Dim open As String = DB_File_Name
             main.Menu_Syoki.PerformClick()
             Assert.Equal(1, Sw_Kidou_Menu)
             Assert.True(StartScreen().Visible)
             Assert.Contains("help.mdb", StartScreen().ListView1.Items.Cast(Of ListViewItem)().Select(Function(x) x.Text))
             Assert.Equal(1, StartScreen().ListView1.Columns.Count)
             Assert.False(main.IsDisposed)
+            ' A file picked in its list is not the editor's file until Next opens it.
+            StartScreen().ListView1.Items.Cast(Of ListViewItem)().First(Function(x) x.Text = "POP見本.mdb").Selected = True
+            Assert.Equal(open, DB_File_Name)
         Finally
             Sw_Kidou_Menu = 0
         End Try

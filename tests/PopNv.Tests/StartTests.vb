@@ -61,6 +61,13 @@ Public Class StartTests
             f.Cmd_Next.PerformClick()
             Assert.Equal(other & C_PathSep & "o.mdb", DB_File_Name)
             Assert.Equal(other & C_PathSep, GetSetting(REG_KEY, "PopMain", "DPath", ""))
+            ' A folder with no data file lists none, and Next asks for one instead of opening the
+            ' name chosen before.
+            Dim empty As String = C_PopPath & C_PathSep & "empty"
+            IO.Directory.CreateDirectory(empty)
+            Answering(Sub() f.Cmd_Ref.PerformClick(), New Action(Of CommonDialog)(Sub(d) CType(d, FolderBrowserDialog).SelectedPath = empty))
+            Assert.Equal(0, f.ListView1.Items.Count)
+            Assert.Equal({"ファイルの一覧表を選択してください。"}, Answering(Sub() f.Cmd_Next.PerformClick(), DialogResult.OK).ToArray())
             f.Close()
         Finally
             SaveSetting(REG_KEY, "PopMain", "DPath", C_DatPath)
@@ -145,19 +152,28 @@ Public Class StartTests
         Dim before As Integer = Shown("次へ").Count
         Dim first As Process = StartCopy()
         Dim second As Process = Nothing
+        Dim sample As String = C_DatPath & "POP見本.mdb"
         Try
             Assert.True(WaitFor(Function() Shown("次へ").Count > before))
+            ' The second copy goes no further than its message, so it does not copy the sample back.
+            IO.File.Delete(sample)
             second = StartCopy()
             Assert.True(WaitFor(Function() Shown("OK").Count > 0))
             Assert.False(second.HasExited)
             Dim ok As Point = Shown("OK")(0)
             Sh("xdotool mousemove " & ok.X & " " & ok.Y & " click 1")
             Assert.True(second.WaitForExit(10000))
+            Assert.False(IO.File.Exists(sample))
             Assert.False(first.HasExited)
         Finally
             For Each p As Process In {first, second}
                 If p IsNot Nothing AndAlso Not p.HasExited Then p.Kill()
+                If p IsNot Nothing Then p.WaitForExit()
             Next
+            ' The pointer leaves the place where the copies' windows were, so the next forms do
+            ' not look for it in windows that are going away.
+            Sh("xdotool mousemove 0 0")
+            IO.File.Copy(IO.Path.Combine(AppDir, "POP見本.mdb"), sample, True)
         End Try
     End Sub
 
