@@ -1,7 +1,3 @@
-Imports System.Drawing.Printing
-Imports DotNetBarcode
-
-
 Partial Public Class Form2_Main
     Inherits System.Windows.Forms.Form
 

@@ -1,8 +1,3 @@
-Imports System.IO
-Imports System.Data.OleDb
-Imports System.Timers
-Imports System.Data.SqlClient
-
 Partial Public Class Form2_Main
     Inherits System.Windows.Forms.Form
 

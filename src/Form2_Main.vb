@@ -1,7 +1,3 @@
-Imports System.Data.OleDb
-Imports System.Drawing.Printing
-Imports Microsoft.VisualBasic.PowerPacks
-
 Partial Public Class Form2_Main
     Inherits System.Windows.Forms.Form
 

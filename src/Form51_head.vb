@@ -1,5 +1,3 @@
-Imports MDBDB.MDBDB
-
 Public Class Form51_head
 
     Private Sub Form52_dai_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -1,6 +1,3 @@
-Imports System.Data.OleDb
-Imports Microsoft.VisualBasic.ControlChars
-Imports System.Drawing.Text
 ''' <summary>
 ''' Options dialog. Settings live in shared variables and under the registry app name "POPn@vi".
 ''' Edits are written only by Cmd_OK, except the reset button, which writes at once.

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 Public Class Form9_VL
 
     Private Sub Form9_VL_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

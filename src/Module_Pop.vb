@@ -3,7 +3,6 @@ Option Explicit On
 Imports MDBDB
 Imports System.Drawing.Imaging
 Imports System.Drawing.Drawing2D
-Imports System.DotNetBarcode
 Imports System.Runtime.InteropServices
 
 Module Module_Pop
