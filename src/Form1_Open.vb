@@ -31,8 +31,6 @@ Public Class Form1_Open
         ' PCIDチェックおよび試用チェック
         '---------------------------
         Dim newfrm2 As Object = New Form91_key
-        Dim ring As Integer
-        Dim SW_PCID As String
         '-------------------------------------------------------------------
         ' MultiStart Check
         '-------------------------------------------------------------------
@@ -144,10 +142,8 @@ Public Class Form1_Open
         Dim Top_Folder As String
         Dim FILe_info() As String
 
-        Dim DF_Name As String
-
         '' MDB Load 
-        Dim Zzz, Sw As String
+        Dim Zzz As String
         Dim no As Integer
         Dim Title(3) As String
 
@@ -233,7 +229,6 @@ DBMDB_Disp_Rtn_loop:
         'Ver12
         'Next処理
         Dim Key_S As String
-        Dim fileCount As Long
         ' === Next読込
         If Chk_Jikai.Checked Then
             SaveSetting("POPn@vi", "PopMain", "NextDisp", "1")
@@ -480,14 +475,12 @@ DBMDB_Disp_Rtn_loop:
         '***********************************************
         'Ver1.11
         'File Name Set
-        Dim Form12_key As System.Windows.Forms.Form
         Dim RtnKey As System.Windows.Forms.DialogResult
         Dim Sw_Save As String
 
         Dim Pic_path As String
         Dim File_String As String
         Dim File_Name As String
-        Dim File_String_NM As String
         Dim fg As Integer
         Dim kk As Integer
 

@@ -430,7 +430,6 @@ Partial Public Class Form2_Main
     End Sub
 
     Private Sub Pic1_MsDown(ByVal X As Object, ByVal Y As Object)
-        Dim wwx(0 To 3) As String
         Dim ww_BodyIX_Wk As Long
         Dim ww_BodyIX_Max As Integer
         Dim ww_BodyIX_Min As Integer

@@ -126,7 +126,6 @@ Partial Public Class Form2_Main
         ' under the cursor and spoil the deltas taken against sngX and sngY.
         Dim X As Single = e.X + Shape1.Left
         Dim Y As Single = e.Y + Shape1.Top
-        Dim Button As Integer = e.Button
         Call Pic1_MsDown(X, Y)
     End Sub
     '   マウスが動かされたときの処理
