@@ -46,7 +46,7 @@ Public Class Form1_Open
         End If
         Me.Width = 580
         Me.Height = 435
-        Label_Version.Text = "Ver.12.01"
+        Label_Version.Text = "Ver." & C_Version
         If Sw_Kidou_Menu = 0 Then '起動メニューからの選択以外
             Init_rtn() ' Call Init Rtn
             If SW_Otameshi = "Yes" Then
@@ -140,7 +140,7 @@ Public Class Form1_Open
 
     Private Sub MDB_Disp_Rtn()
         Dim Top_Folder As String
-        Dim FILe_info() As String
+        Dim File_info() As String
 
         '' MDB Load 
         Dim Zzz As String
@@ -178,16 +178,16 @@ TopFolder_END:
         ' AllDirectories also lists files in subfolders. A missing folder is reported and listed
         ' as empty, so the rest of the start still runs.
         Try
-            FILe_info = System.IO.Directory.GetFiles(Top_Folder, "*", System.IO.SearchOption.AllDirectories)
+            File_info = System.IO.Directory.GetFiles(Top_Folder, "*", System.IO.SearchOption.AllDirectories)
         Catch ex As Exception
             MsgBox(ex.Message, vbExclamation + vbApplicationModal, "オープン")
-            FILe_info = New String() {}
+            File_info = New String() {}
         End Try
         Mdb_max = 0
 
-        For i = 0 To FILe_info.Length - 1
+        For i = 0 To File_info.Length - 1
             'File Add
-            If UCase(Microsoft.VisualBasic.Right(FILe_info(i), 9)) = "POPDB.MDB" Or Not UCase(Microsoft.VisualBasic.Right(FILe_info(i), 4)) = ".MDB" Then
+            If UCase(Microsoft.VisualBasic.Right(File_info(i), 9)) = "POPDB.MDB" Or Not UCase(Microsoft.VisualBasic.Right(File_info(i), 4)) = ".MDB" Then
                 GoTo DBMDB_Disp_Rtn_loop
             End If
             Mdb_max = Mdb_max + 1
@@ -196,7 +196,7 @@ TopFolder_END:
             ReDim Preserve MdbTbl(Mdb_max)
             ' Stores the path relative to Top_Folder, e.g. "sub\a.mdb". Later code joins it back
             ' onto Sw_DatPath.
-            MdbTbl(Mdb_max).FileN = Mid(FILe_info(i), Len(Top_Folder) + 1)
+            MdbTbl(Mdb_max).FileN = Mid(File_info(i), Len(Top_Folder) + 1)
 DBMDB_Disp_Rtn_loop:
         Next
 
@@ -478,16 +478,16 @@ DBMDB_Disp_Rtn_loop:
         Dim RtnKey As System.Windows.Forms.DialogResult
         Dim Sw_Save As String
 
-        Dim Pic_path As String
+        Dim PopDB_path As String
         Dim File_String As String
         Dim File_Name As String
         Dim fg As Integer
         Dim kk As Integer
 
         ' The blank template PopDB.mdb must sit beside the executable.
-        Pic_path = System.IO.Path.GetDirectoryName( _
+        PopDB_path = System.IO.Path.GetDirectoryName( _
                                     System.Reflection.Assembly.GetExecutingAssembly.Location)
-        Pic_path = Pic_path & C_PathSep & "PopDB.mdb"
+        PopDB_path = PopDB_path & C_PathSep & "PopDB.mdb"
         File_Name = ""
         File_String = ""
 
@@ -524,14 +524,14 @@ DBMDB_Disp_Rtn_loop:
 
             File_String = SaveFileDialog1.FileName
 
-            If Dir(Pic_path, vbNormal) = "" Then
+            If Dir(PopDB_path, vbNormal) = "" Then
                 MsgBox("ファイルが壊れているか、誤っています。PopDB.mdb", vbExclamation + vbApplicationModal, "オープン")
                 RC = 0
                 Exit Sub
             End If
             ' Overwrite is True, so choosing an existing file in the dialog replaces it with the
             ' empty template.
-            System.IO.File.Copy(Pic_path, File_String, True)
+            System.IO.File.Copy(PopDB_path, File_String, True)
             DB_File_Name = File_String
 
             i = Microsoft.VisualBasic.Len(File_String)

@@ -96,7 +96,7 @@ Partial Public Class Form2_Main
             Shape1.Visible = False
 
             '項目を新規に登録した後、一つ前の表示に戻す
-            flgDown = 1
+            flgDown = True
             ' Same cursor reset as after adding, deleting or selecting; keep these values in step
             ' across those handlers.
             intDirection = 16
@@ -170,7 +170,7 @@ Partial Public Class Form2_Main
         Shape1.Visible = False
 
         '項目を新規に登録した後、一つ前の表示に戻す
-        flgDown = 1
+        flgDown = True
         intDirection = 16
         intCursor = 1
         ww_BodyIX = Body_Max
@@ -189,20 +189,20 @@ Partial Public Class Form2_Main
     End Sub
 
     Private Sub btnPopNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPopNew.Click
-        Dim maxox As Long = 0
+        Dim max_no As Long = 0
 
         For i = 1 To Head_Max
-            If HeadTbl(i).POPNo > maxox Then
-                maxox = HeadTbl(i).POPNo
+            If HeadTbl(i).POPNo > max_no Then
+                max_no = HeadTbl(i).POPNo
             End If
         Next i
 
         Head_Max = Head_Max + 1
         ReDim Preserve HeadTbl(Head_Max)
 
-        maxox = maxox + 1
+        max_no = max_no + 1
 
-        HeadTbl(Head_Max).POPNo = maxox
+        HeadTbl(Head_Max).POPNo = max_no
         HeadTbl(Head_Max).Name = "新規"
         HeadTbl(Head_Max).CreateDate = Format(Now, "yyyyMMdd")
         HeadTbl(Head_Max).UpdDate = 0
@@ -216,13 +216,13 @@ Partial Public Class Form2_Main
         HeadTbl(Head_Max).TyoX = 0
         HeadTbl(Head_Max).TyoY = 0
 
-        NOW_POPNo = maxox  'POPNo
+        NOW_POPNo = max_no  'POPNo
         NOW_POPIX = Head_Max  'POPのIX
 
         ' Cuts the item table down to slot 1, dropping the previous layout's items from memory,
         ' and sets every field of that slot anew; nothing is written here.
         ReDim Preserve BodyTbl(1)
-        BodyTbl(1).POPNo = maxox
+        BodyTbl(1).POPNo = max_no
         BodyTbl(1).Font = C_Font
         BodyTbl(1).Left = 10
         BodyTbl(1).Top = 10
@@ -254,7 +254,7 @@ Partial Public Class Form2_Main
         Call Clr_Property_Rtn()                           'プロパティのクリア
         Shape1.Visible = False
 
-        flgDown = 1
+        flgDown = True
         intDirection = 16
         intCursor = 1
         ww_BodyIX = 1
@@ -274,24 +274,22 @@ Partial Public Class Form2_Main
     End Sub
 
     Private Sub btnSyosiki_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSyosiki.Click
-        Dim ifStyle As FontStyle = 0
+        Dim ifStyle As FontStyle = FontStyle.Regular
 
         i = ww_BodyIX
 
-        ' The style value is built from FontStyle bits: Futo adds Bold (1), Sya Italic (2), Sita
-        ' Underline (4), Uchi Strikeout (8). Futo and Sita set gives 5, Bold plus Underline. These
-        ' must stay paired with the assignments made after OK.
+        ' The four style flags must stay paired with the assignments made after OK.
         If BodyTbl(i).Futo = True Then
-            ifStyle = ifStyle + 1
+            ifStyle = ifStyle Or FontStyle.Bold
         End If
         If BodyTbl(i).Sya = True Then
-            ifStyle = ifStyle + 2
+            ifStyle = ifStyle Or FontStyle.Italic
         End If
         If BodyTbl(i).Sita = True Then
-            ifStyle = ifStyle + 4
+            ifStyle = ifStyle Or FontStyle.Underline
         End If
         If BodyTbl(i).Uchi = True Then
-            ifStyle = ifStyle + 8
+            ifStyle = ifStyle Or FontStyle.Strikeout
         End If
 
         ' The 9-point size only drives the preview label; only the font name and the four style
@@ -375,7 +373,7 @@ Partial Public Class Form2_Main
         Shape1.Visible = False
 
         '項目を新規に登録した後、一つ前の表示に戻す
-        flgDown = 1
+        flgDown = True
         intDirection = 16
         intCursor = 1
 
@@ -494,7 +492,7 @@ Partial Public Class Form2_Main
                     Call Clr_Property_Rtn()                           'プロパティのクリア
                     Shape1.Visible = False
 
-                    flgDown = 1
+                    flgDown = True
                     intDirection = 16
                     intCursor = 1
                     ww_BodyIX = 1
@@ -519,9 +517,8 @@ Partial Public Class Form2_Main
     End Sub
 
     Private Sub Menu_Version_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Version.Click
-        Dim f As Object
+        Dim f As New Form9_VL
         ' Each click opens another non-modal window.
-        f = New Form9_VL
         f.Show()
 
     End Sub

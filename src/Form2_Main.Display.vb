@@ -381,22 +381,22 @@ Partial Public Class Form2_Main
     End Sub
 
     Private Sub Menu_Head_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Menu_Head.Click
-        Dim ff As Object = New Form51_head
+        Dim ff As New Form51_head
         Call ff.ShowDialog()
     End Sub
 
     Private Sub Menu_Body_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Menu_Body.Click
-        Dim ff As Object = New Form52_body
+        Dim ff As New Form52_body
         Call ff.ShowDialog()
     End Sub
 
     Private Sub Menu_Export_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Menu_Export.Click
-        Dim ff As Object = New Form6_Exp
+        Dim ff As New Form6_Exp
         Call ff.ShowDialog()
     End Sub
 
     Private Sub Menu_Import_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Menu_Import.Click
-        Dim ff As Object = New Form7_Imp
+        Dim ff As New Form7_Imp
         Call ff.ShowDialog()
     End Sub
 

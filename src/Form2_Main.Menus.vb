@@ -16,7 +16,7 @@ Partial Public Class Form2_Main
     End Sub
 
     Private Sub Menu_User2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_User2.Click
-        Dim ff As Object = New Form92_key2
+        Dim ff As New Form92_key2
         Call ff.Show()
     End Sub
 
@@ -88,10 +88,10 @@ Partial Public Class Form2_Main
         ' Working from the last character back, this blanks each character until a separator is
         ' hit, so RTrim leaves the folder part, e.g. "C:\pop\a.mdb" becomes "C:\pop\".
         While Not (i = 0 Or wwx = 1)
-            If Mid(wwDir, CInt(i), 1) = C_PathSep Then 'ディレクトリセパレータ(\)を返す。ﾌｧｲﾙ名前を取られると出てこない
+            If Mid(wwDir, i, 1) = C_PathSep Then 'ディレクトリセパレータ(\)を返す。ﾌｧｲﾙ名前を取られると出てこない
                 wwx = 1
             Else
-                Mid(wwDir, CInt(i), 1) = " " 'ファイル名の一字を削除
+                Mid(wwDir, i, 1) = " " 'ファイル名の一字を削除
             End If
             i = i - 1
         End While
@@ -129,12 +129,12 @@ Partial Public Class Form2_Main
             ' Collects the characters after the last separator, e.g. "D:\x\b.mdb" gives "b.mdb"; a
             ' path with no separator is taken whole.
             While i >= 1
-                If Mid(DB_File_Name, CInt(i), 1) = C_PathSep Then 'ディレクトリセパレータ(\)を返す。ﾌｧｲﾙ名前を取られると出てこない
+                If Mid(DB_File_Name, i, 1) = C_PathSep Then 'ディレクトリセパレータ(\)を返す。ﾌｧｲﾙ名前を取られると出てこない
                     Exit While
 
                 End If
-                ww_Ntdir = Mid(DB_File_Name, CInt(i), 1) + ww_Ntdir
-                i = i + (-1)
+                ww_Ntdir = Mid(DB_File_Name, i, 1) + ww_Ntdir
+                i = i - 1
             End While
             DB_File_Name_Nm = ww_Ntdir
 
@@ -181,7 +181,7 @@ Partial Public Class Form2_Main
         If Sw_Printer = 0 Then
             Timer_Print.Enabled = True
         Else
-            Dim ff As Object = New Form3_Print
+            Dim ff As New Form3_Print
             Call ff.Show()
             Me.Cursor = Cursors.Default
         End If
@@ -265,12 +265,12 @@ Partial Public Class Form2_Main
             wwFileName = wwDir
             wwx = 0
             While i <> 0
-                If Mid(wwFileName, CInt(i), 1) = C_PathSep Then
+                If Mid(wwFileName, i, 1) = C_PathSep Then
 
                     wwx = 1
-                    Mid(wwFileName, CInt(i), 1) = " "
+                    Mid(wwFileName, i, 1) = " "
                 ElseIf wwx = 1 Then
-                    Mid(wwFileName, CInt(i), 1) = " "
+                    Mid(wwFileName, i, 1) = " "
                 End If
                 i = i - 1
             End While
@@ -341,12 +341,12 @@ Partial Public Class Form2_Main
 
                 wwx = 0
                 While i <> 0
-                    If Mid(Dir1, CInt(i), 1) = C_PathSep Then
+                    If Mid(Dir1, i, 1) = C_PathSep Then
 
                         wwx = 1
-                        Mid(Dir1, CInt(i), 1) = " "
+                        Mid(Dir1, i, 1) = " "
                     ElseIf wwx = 1 Then
-                        Mid(Dir1, CInt(i), 1) = " "
+                        Mid(Dir1, i, 1) = " "
                     End If
                     i = i - 1
                 End While
@@ -374,7 +374,7 @@ Partial Public Class Form2_Main
                     Call Disp_PopList_Rtn()
                     Call Clr_Property_Rtn()
                     flgDown = True                 'Form内のShapeが最初に選択されていたら真
-                    intDirection = 16              'Shapeの向き 12:左端 16:上端 15:右端 17:下端
+                    intDirection = 16              'Shapeの向き 1:左端 2:右端 4:上端 8:下端 16:枠内
                     intCursor = 1
                     ' The first body element becomes the selection and Shape1 is laid over its
                     ' bounds.
@@ -408,7 +408,7 @@ Partial Public Class Form2_Main
     End Sub
 
     Private Sub Menu_Opt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Opt.Click
-        Dim ff As Object = New Form93_Option
+        Dim ff As New Form93_Option
         Call ff.Show()
     End Sub
 
@@ -499,7 +499,7 @@ Partial Public Class Form2_Main
                 Shape1.Height = BodyTbl(ww_BodyIX).Height
                 Shape1.Width = BodyTbl(ww_BodyIX).Width
                 flgDown = True                 'Form内のShapeが最初に選択されていたら真
-                intDirection = 16              'Shapeの向き 12:左端 16:上端 15:右端 17:下端
+                intDirection = 16              'Shapeの向き 1:左端 2:右端 4:上端 8:下端 16:枠内
                 intCursor = 1
             End If
 

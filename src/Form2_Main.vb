@@ -47,7 +47,6 @@ Partial Public Class Form2_Main
         End With
 
         Cbo_Bar.Items.Clear()
-        Cbo_Bar.Items.Clear()
         Cbo_Bar.Items.Add("－バーコードなし－")
         Cbo_Bar.Items.Add("ＪＡＮ(8桁)")
         Cbo_Bar.Items.Add("ＪＡＮ(13桁)")
@@ -99,12 +98,11 @@ Partial Public Class Form2_Main
     Private Sub Form2_Main_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
         If Sw_update = 1 Then
             RC = MsgBox("変更データを保存しますか？", MsgBoxStyle.OkCancel + MsgBoxStyle.Question + MsgBoxStyle.Critical + MsgBoxStyle.SystemModal + MsgBoxStyle.MsgBoxSetForeground, "保存")
-            ' 1 is the OK result and 2 is Cancel.
-            If RC = 1 Then  '保存する
+            If RC = vbOK Then  '保存する
                 Call Write_rtn()
                 Sw_update = 0
             End If
-            If RC = 2 Then  '保存しない
+            If RC = vbCancel Then  '保存しない
                 Exit Sub
             End If
         End If
@@ -127,8 +125,7 @@ Partial Public Class Form2_Main
             Next
             If Len(Now_Text) >= 1 Then
                 RC = MsgBox("削除しても良いですか？", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo, "削除")
-                ' 6 is the Yes result of MsgBox.
-                If RC <> 6 Then Exit Sub
+                If RC <> vbYes Then Exit Sub
                 '---- 選択データを削除する -----
                 NOW_POPNo = CNull(Now_Text, 0)
                 Call Del_Pop_Rtn()

@@ -1,23 +1,23 @@
 Public Class Form51_head
 
-    Private Sub Form52_dai_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form51_head_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim X, y As Integer
+        Dim X, Y As Integer
         Dim ii As Integer
         Me.Cursor = Cursors.WaitCursor
 
         Me.Cursor = Windows.Forms.Cursors.Default
 
-        y = Val(GetSetting("POPn@vi", "Head", "Left", "0"))
-        X = Val(GetSetting("POPn@vi", "Head", "Top", "0"))
+        X = Val(GetSetting("POPn@vi", "Head", "Left", "0"))
+        Y = Val(GetSetting("POPn@vi", "Head", "Top", "0"))
 
         ' With no saved position (both 0) or when Left plus Top exceeds 2000 (for example 1500 +
         ' 700), the window is centered instead.
-        If (y = 0 And X = 0) Or (y + X) > 2000 Then
+        If (X = 0 And Y = 0) Or (X + Y) > 2000 Then
             Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Else
-            Me.Left = y
-            Me.Top = X
+            Me.Left = X
+            Me.Top = Y
         End If
 
         Sw_Head_update = 0

@@ -47,9 +47,9 @@ Public Class Form6_Exp
         Me.Cursor = System.Windows.Forms.Cursors.Default
 
         If Sw_RC = 0 Then
-            MsgBox("正常終了しました｡", 64 + 0, "エクスポート")
+            MsgBox("正常終了しました｡", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "エクスポート")
         Else
-            MsgBox("エクスポートに失敗しました！", 48 + 0, "エクスポート")
+            MsgBox("エクスポートに失敗しました！", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "エクスポート")
         End If
 
     End Sub
@@ -95,12 +95,12 @@ Public Class Form6_Exp
 
     Private Sub Cmd_exp_Text_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_exp_Text.Click
         If Txt_exp_file.Text = "" Then
-            MsgBox("テキストファイルが指定されていません。", 48 + 0, "エクスポート")
+            MsgBox("テキストファイルが指定されていません。", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "エクスポート")
             Exit Sub
         End If
 
         If Cbo_exp.SelectedIndex = -1 Then
-            MsgBox("データの種類が指定されていません。", 48 + 0, "エクスポート")
+            MsgBox("データの種類が指定されていません。", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "エクスポート")
             Exit Sub
         End If
 

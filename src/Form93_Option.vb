@@ -266,8 +266,7 @@ Public Class Form93_Option
     Private Sub Cmd_Syoki_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Syoki.Click
         Try
             RC = MsgBox("すべての設定を初期値にしますか？", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "オプション")
-            ' 6 is the Yes result of MsgBox.
-            If RC = 6 Then
+            If RC = vbYes Then
                 ' The defaults are written to the registry immediately, so Cancel does not undo
                 ' them.
                 SaveSetting("POPn@vi", "PopMain", "DPath", C_DatPath)

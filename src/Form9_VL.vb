@@ -31,7 +31,7 @@ Public Class Form9_VL
             LabelUser.Text = MyUser & "　様"
         End If
 
-        Label_Version.Text = "12.01"
+        Label_Version.Text = C_Version
         Me.Height = 485
         Me.Width = 530
 

@@ -203,8 +203,7 @@ Module Module_Pop
 
 
     ''' <summary>
-    ''' Design canvas sizes. Ritu_Set_Rtn divides by the same numbers written as literals, so both
-    ''' must change together.
+    ''' Design canvas sizes, upright (P) and sideways (L); Ritu_Set_Rtn scales the print by them.
     ''' </summary>
     Public Const C_PA_X As Integer = 350
     Public Const C_PA_Y As Integer = 562
@@ -341,17 +340,6 @@ Module Module_Pop
         If C_Font = "0" Then
             SaveSetting(REG_KEY, "PopMain", "FONT", "MS UI Gothic")
             C_Font = "MS UI Gothic"
-        End If
-
-        ww_MdbTime = GetSetting(REG_KEY, "PopMain", "MDBTIME", "0")
-        If ww_MdbTime = "0" Then
-            SaveSetting(REG_KEY, "PopMain", "MDBTIME", "3")
-            ww_MdbTime = 3
-        End If
-
-        C_Font = GetSetting(REG_KEY, "PopMain", "FONT", "0")
-        If C_Font = "0" Then
-            SaveSetting(REG_KEY, "PopMain", "FONT", "MS UI Gothic")
         End If
 
         'Main_menu
@@ -824,34 +812,34 @@ Module Module_Pop
     ''' </summary>
     Sub Read_Printer_Rtn()
         Dim Psize_IX As Integer
-        Dim Psize As New Report1_Zu
+        Dim rpt As New Report1_Zu
         Try
             Prn_Max = 0
-            For Psize_IX = 0 To Psize.Document.Printer.PaperSizes.Count - 1
-                If (Psize.Document.Printer.PaperSizes(Psize_IX).Height > 0) And _
-                 Psize.Document.Printer.PaperSizes(Psize_IX).Width And _
-                 (Psize.Document.Printer.PaperSizes(Psize_IX).Height <= 2339) And _
-                 (Psize.Document.Printer.PaperSizes(Psize_IX).Width <= 1654) And _
+            For Psize_IX = 0 To rpt.Document.Printer.PaperSizes.Count - 1
+                If (rpt.Document.Printer.PaperSizes(Psize_IX).Height > 0) And _
+                 rpt.Document.Printer.PaperSizes(Psize_IX).Width And _
+                 (rpt.Document.Printer.PaperSizes(Psize_IX).Height <= 2339) And _
+                 (rpt.Document.Printer.PaperSizes(Psize_IX).Width <= 1654) And _
                  Prn_Max <= 100 Then
 
                     Prn_Max = Prn_Max + 1
                     ReDim Preserve PrnTbl(Prn_Max)
                     ' For custom sizes PaperKind is the fixed text "Custom", and for others it
                     ' repeats the paper name.
-                    If UCase(Psize.Document.Printer.PaperSizes(Psize_IX).Kind.ToString()) = "CUSTOM" Then
-                        PrnTbl(Prn_Max).PaperName = Psize.Document.Printer.PaperSizes(Psize_IX).PaperName.ToString()
+                    If UCase(rpt.Document.Printer.PaperSizes(Psize_IX).Kind.ToString()) = "CUSTOM" Then
+                        PrnTbl(Prn_Max).PaperName = rpt.Document.Printer.PaperSizes(Psize_IX).PaperName.ToString()
                         PrnTbl(Prn_Max).PaperKind = "Custom"
                     Else
-                        PrnTbl(Prn_Max).PaperName = Psize.Document.Printer.PaperSizes(Psize_IX).PaperName.ToString()
-                        PrnTbl(Prn_Max).PaperKind = Psize.Document.Printer.PaperSizes(Psize_IX).PaperName.ToString()
+                        PrnTbl(Prn_Max).PaperName = rpt.Document.Printer.PaperSizes(Psize_IX).PaperName.ToString()
+                        PrnTbl(Prn_Max).PaperKind = rpt.Document.Printer.PaperSizes(Psize_IX).PaperName.ToString()
                     End If
 
-                    If Psize.Document.Printer.PaperSizes(Psize_IX).Height > Psize.Document.Printer.PaperSizes(Psize_IX).Width Then
-                        PrnTbl(Prn_Max).Height = Psize.Document.Printer.PaperSizes(Psize_IX).Height
-                        PrnTbl(Prn_Max).Width = Psize.Document.Printer.PaperSizes(Psize_IX).Width
+                    If rpt.Document.Printer.PaperSizes(Psize_IX).Height > rpt.Document.Printer.PaperSizes(Psize_IX).Width Then
+                        PrnTbl(Prn_Max).Height = rpt.Document.Printer.PaperSizes(Psize_IX).Height
+                        PrnTbl(Prn_Max).Width = rpt.Document.Printer.PaperSizes(Psize_IX).Width
                     Else
-                        PrnTbl(Prn_Max).Height = Psize.Document.Printer.PaperSizes(Psize_IX).Width
-                        PrnTbl(Prn_Max).Width = Psize.Document.Printer.PaperSizes(Psize_IX).Height
+                        PrnTbl(Prn_Max).Height = rpt.Document.Printer.PaperSizes(Psize_IX).Width
+                        PrnTbl(Prn_Max).Width = rpt.Document.Printer.PaperSizes(Psize_IX).Height
                     End If
                 End If
             Next
@@ -923,8 +911,8 @@ Module Module_Pop
     ''' Sets C_Pix/C_Piy, the factors from design coordinates to output pixels, and both are 1 when
     ''' Sw_Preview = 0. Otherwise the PrnTbl entry for Sw_Opt1 is used; PrnTbl is 1-based, hence the
     ''' +1. Its size is multiplied by 1.88 and swapped when Sw_Opt2 is not 0. It is then divided by
-    ''' the design canvas, 350 × 562 upright or 690 × 430 sideways, and scaled by Sw_Bairitu
-    ''' percent.
+    ''' the design canvas, C_PA_X × C_PA_Y upright or C_LA_X × C_LA_Y sideways, and scaled by
+    ''' Sw_Bairitu percent.
     ''' </summary>
     Sub Ritu_Set_Rtn()
         Try
@@ -948,21 +936,11 @@ Module Module_Pop
             ' Format rounds to one decimal. Example: width 827 and height 1169 upright give 1555 /
             ' 350 = 4.4 and 2198 / 562 = 3.9, which stay as they are at Sw_Bairitu 100.
             If Sw_Opt2 = 0 Then
-                If Sw_Opt1 = 2 Or Sw_Opt1 = 4 Then
-                    C_Pix = Format(pWidth / 350, "##.#")
-                    C_Piy = Format(pHeight / 562, "##.#")
-                Else
-                    C_Pix = Format(pWidth / 350, "##.#")
-                    C_Piy = Format(pHeight / 562, "##.#")
-                End If
+                C_Pix = Format(pWidth / C_PA_X, "##.#")
+                C_Piy = Format(pHeight / C_PA_Y, "##.#")
             Else
-                If Sw_Opt1 = 0 Or Sw_Opt1 = 2 Then
-                    C_Pix = Format(pWidth / 690, "##.#")
-                    C_Piy = Format(pHeight / 430, "##.#")
-                Else
-                    C_Pix = Format(pWidth / 690, "##.#")
-                    C_Piy = Format(pHeight / 430, "##.#")
-                End If
+                C_Pix = Format(pWidth / C_LA_X, "##.#")
+                C_Piy = Format(pHeight / C_LA_Y, "##.#")
             End If
             C_Pix = C_Pix * Sw_Bairitu / 100
             C_Piy = C_Piy * Sw_Bairitu / 100
@@ -1023,7 +1001,7 @@ Module Module_Pop
             If strFont = "" Then
                 strFont = C_Font
             End If
-            Dim fnt As Object = New Font(strFont, 30, fontsty)
+            Dim fnt As New Font(strFont, 30, fontsty)
             Dim sf As New StringFormat
             ' The layout width of 30000 keeps MeasureString from wrapping, so each measurement is
             ' of the unwrapped text.
@@ -1190,11 +1168,7 @@ Module Module_Pop
         Dim pathTrial As GraphicsPath
         Try
             If Sw_Preview = 0 Then
-                If Form2_Main.Pic1.BackgroundImage Is Nothing Then
-                    Form2_Main.Pic1.BackgroundImage = bmp
-                Else
-                    Form2_Main.Pic1.BackgroundImage = bmp
-                End If
+                Form2_Main.Pic1.BackgroundImage = bmp
                 ' The Graphics is rebound to the background image, so on this path the grph the
                 ' caller passed is not used; the one made here is disposed at the end.
                 grph = Graphics.FromImage(Form2_Main.Pic1.BackgroundImage)
@@ -1219,21 +1193,18 @@ Module Module_Pop
                 Else
                     strFont = BodyTbl(lab_ix).Font
                 End If
-                ' The added values are the FontStyle flags: Futo adds Bold (1), Sya adds Italic
-                ' (2), Sita adds Underline (4) and Uchi adds Strikeout (8). Each flag is added at
-                ' most once, so the sum equals a bitwise Or.
                 fontsty = FontStyle.Regular
                 If BodyTbl(lab_ix).Futo Then
-                    fontsty = fontsty + 1
+                    fontsty = fontsty Or FontStyle.Bold
                 End If
                 If BodyTbl(lab_ix).Sya Then
-                    fontsty = fontsty + 2
+                    fontsty = fontsty Or FontStyle.Italic
                 End If
                 If BodyTbl(lab_ix).Sita Then
-                    fontsty = fontsty + 4
+                    fontsty = fontsty Or FontStyle.Underline
                 End If
                 If BodyTbl(lab_ix).Uchi Then
-                    fontsty = fontsty + 8
+                    fontsty = fontsty Or FontStyle.Strikeout
                 End If
                 ' Sets ww_dot to the largest point size that fits this item's box. It also
                 ' overwrites the module-level i and j.
@@ -1499,11 +1470,7 @@ Module Module_Pop
                             End If
                             intW2 = intW1 + lngFuti
                             intW3 = intW2 + lngFuti
-                            If Sw_Preview = 0 Then
-                                path12a.AddString(strTxt, New FontFamily(strFont), fontsty, intDot, New Point(pLeft, pTop), StringFormat.GenericDefault)
-                            Else
-                                path12a.AddString(strTxt, New FontFamily(strFont), fontsty, intDot, New Point(pLeft, pTop), StringFormat.GenericDefault)
-                            End If
+                            path12a.AddString(strTxt, New FontFamily(strFont), fontsty, intDot, New Point(pLeft, pTop), StringFormat.GenericDefault)
                             pen12a = New Pen(Color.FromArgb(255, col2), intW3)
                             grph.DrawPath(pen12a, path12a)
                             pen12b = New Pen(Color.White, intW2)
@@ -1655,15 +1622,15 @@ Module Module_Pop
                 strSQL &= ") VALUES ("
                 strSQL &= BodyTbl(i).POPNo & ","
                 strSQL &= BodyTbl(i).ItemNo & ","
-                ' Text, font and picture path are passed as ? parameters. OLE DB binds ? by
-                ' position, not by name, so the AddWithValue calls below must keep the same order
-                ' as the ? marks.
+                ' Text, font and picture path are passed as ? parameters. They bind by position,
+                ' not by name, so the AddWithValue calls below must keep the same order as the ?
+                ' marks.
                 strSQL &= "?,"
                 strSQL &= BodyTbl(i).Zokusei & ","
                 strSQL &= BodyTbl(i).Iro & ","
                 strSQL &= BodyTbl(i).iro1 & ","
                 strSQL &= "?,"
-                ' Boolean fields concatenate as True or False, which Access SQL reads as literals.
+                ' Boolean fields concatenate as True or False, which the SQL reads as literals.
                 strSQL &= BodyTbl(i).Futo & ","
                 strSQL &= BodyTbl(i).Sya & ","
                 strSQL &= BodyTbl(i).Uchi & ","

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 3, opening a data file, and job 4, the cards of the open file.
+''' Opening a data file, and the cards of the open file.
 ''' </summary>
 Public Class CardTests
     <Fact>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 9, the data menu: the two grids that rewrite the tables, CSV export and import.
+''' The data menu: the two grids that rewrite the tables, CSV export and import.
 ''' </summary>
 Public Class DataTests
     <Fact>

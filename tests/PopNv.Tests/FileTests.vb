@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 2, 3 and 7: new data files, opening, saving and the trial's Save As refusal.
+''' New data files, opening, saving and the trial's Save As refusal.
 ''' </summary>
 Public Class FileTests
     <Fact>

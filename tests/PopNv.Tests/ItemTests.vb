@@ -1,7 +1,7 @@
 Imports ZXing
 
 ''' <summary>
-''' Job 5: the items on the canvas.
+''' The items on the canvas.
 ''' </summary>
 Public Class ItemTests
     <Fact>

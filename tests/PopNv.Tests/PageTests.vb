@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 6, page settings, and job 8, printing through Form3_Print and Report1_Zu.
+''' Page settings, and printing through Form3_Print and Report1_Zu.
 ''' </summary>
 Public Class PageTests
     <Fact>

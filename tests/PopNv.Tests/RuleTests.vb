@@ -1,5 +1,5 @@
 ''' <summary>
-''' Rules the jobs rest on: width-blind names in the data files and the CSV line splitter.
+''' Rules the program rests on: width-blind names in the data files and the CSV line splitter.
 ''' </summary>
 Public Class RuleTests
     <Fact>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 10, settings, and job 11, the help menu.
+''' Settings, and the help menu.
 ''' </summary>
 Public Class SettingsTests
     <Fact>

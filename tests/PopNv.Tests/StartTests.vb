@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 1, the start screen, and job 12, the trial's day count.
+''' The start screen, and the trial's day count.
 ''' </summary>
 Public Class StartTests
     <Fact>
